@@ -26,22 +26,22 @@ Module DuplicateScanner
 
         ' With no websites configured, the settings form is opened and Scan waits for it instead
         ' of scanning.
-        If AppData.dsSettings.Tables(_Websites_Table).Rows.Count = 0 Then
+        If AppData.e_Read.Tables(_Websites_Table).Rows.Count = 0 Then
             MsgBox("No website entries were Found. Please add some website entries before running this checker.", MsgBoxStyle.OkOnly, "No Website Found")
 
-            If gIsSettingsPage = False Then
+            If gInSplash = False Then
                 Dim frmSettings As New DupChecker.frmSettings
-                gIsSettingsPage = True
+                gInSplash = True
                 frmSettings.Show()
                 ' Setting TopMost and clearing it again brings the form to the front without
                 ' keeping it above other windows.
                 frmSettings.TopMost = True
                 frmSettings.TopMost = False
 
-                ' This loop only ends once gIsSettingsPage is set back to False elsewhere.
+                ' This loop only ends once gInSplash is set back to False elsewhere.
                 Do
                     Windows.Forms.Application.DoEvents()
-                Loop Until gIsSettingsPage = False
+                Loop Until gInSplash = False
 
                 For t As Integer = 0 To frmSettings.SettingsTabs.TabPages.Count - 1
                     If frmSettings.SettingsTabs.TabPages(t).Text = "Duplication Page Title" Then
@@ -54,13 +54,14 @@ Module DuplicateScanner
             Exit Sub
         End If
 
-        gMainForm.lvwResultTitles.Items.Clear()
+        gMainForm.lstAuctions.Items.Clear()
+        gGlobalFoundDuplicated = False
 
         ' Items and ReportMsg are not reset here, so a title from an earlier website still
         ' matches, and each e-mail body includes earlier websites' entries. Only the counters are
         ' per website.
-        For index = 0 To AppData.dsSettings.Tables(_Websites_Table).Rows.Count - 1
-            URL = CStr(AppData.dsSettings.Tables(_Websites_Table).Rows(index).Item("Website_URL"))
+        For index = 0 To AppData.e_Read.Tables(_Websites_Table).Rows.Count - 1
+            URL = CStr(AppData.e_Read.Tables(_Websites_Table).Rows(index).Item("Website_URL"))
             Page = 1
             TotalFound = 0
             TotalCnt = 0
@@ -188,13 +189,14 @@ parseSnippet:
                                             ' A blank row separates pairs in the list view, but
                                             ' none is added before the first pair.
                                             If TotalFound > 0 Then
-                                                gMainForm.lvwResultTitles.Items.Add(String.Empty)
+                                                gMainForm.lstAuctions.Items.Add(String.Empty)
                                             End If
 
                                             TotalFound = TotalFound + 1
                                             Duplicated = True
-                                            gMainForm.lvwResultTitles.Items.Add(aTxt).SubItems.Add(tTitle)
-                                            gMainForm.lvwResultTitles.Items.Add(Item.Title).SubItems.Add(Item.Link)
+                                            gGlobalFoundDuplicated = True
+                                            gMainForm.lstAuctions.Items.Add(aTxt).SubItems.Add(tTitle)
+                                            gMainForm.lstAuctions.Items.Add(Item.Title).SubItems.Add(Item.Link)
 
                                             clsIEDocument.SetTextEx(_Site_URL & aTxt & _CSV_Separator & tTitle, 3, -1)
                                             clsIEDocument.SetTextEx(_Site_URL & Item.Title & _CSV_Separator & tTitle, 3, -1)
@@ -246,15 +248,15 @@ parseSnippet:
                 If TotalFound > 0 Then
                     ' The two mail settings are checked separately, so both messages are sent when
                     ' both are enabled.
-                    If gGlobalFoundDuplicated AndAlso AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Enable_Duplication_Email") = True Then
+                    If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Duplication_Email") = True Then
                         Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
                         Dim sss As New ActivityLogger
-                        sss.SendingHTMLMail(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Notification_Email")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("From_Email")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
+                        sss.SendingHTMLMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailName")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
                     End If
 
-                    If gGlobalFoundDuplicated AndAlso AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Enable_Dup_Email") = True Then
+                    If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Dup_Email") = True Then
                         Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
-                        SendMail(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Notification_Email")), Subject, ReportMsg)
+                        SendMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), Subject, ReportMsg)
                     End If
                 End If
             End If

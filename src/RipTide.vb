@@ -2,3 +2,10 @@
 ''' Reports progress as a current count and a total, plus a percent.
 ''' </summary>
 Public Delegate Sub ProgressHandler(ByVal source As p, ByVal current As Long, ByVal total As Long, ByVal percent As Integer)
+
+''' <summary>
+''' A source of progress reports.
+''' </summary>
+Public Class p
+    Public Event Progress As ProgressHandler
+End Class

@@ -44,7 +44,7 @@ Public Class cInputBox
 
     Public Sub Display(ByVal Title As String, ByVal Description As String, Optional ByVal DefaultText As String = "")
         Me.Text = Title
-        Me.Icon = AppState.frmPortal.Icon
+        Me.Icon = gMainForm.Icon
 
         Me.DescriptionLabel.Text = Description
         ' An empty default leaves any existing text in the box.

@@ -13,6 +13,12 @@ Public Class cMessageBox
         End Get
     End Property
 
+    Public Enum enumResults
+        OK = 1
+        Yes = 6
+        No = 7
+    End Enum
+
     Private myResults As String
     ''' <summary>
     ''' Codes: 1 OK, 6 Yes, 7 No, -1 yes/no timeout, 0 no answer yet.
@@ -38,7 +44,7 @@ Public Class cMessageBox
 
     Public Sub Display(ByVal Description As String, ByVal Buttons As Integer, ByVal Title As String, Optional ByVal Timeout As Integer = 30)
         Me.Text = Title
-        Me.Icon = AppState.frmPortal.Icon
+        Me.Icon = gMainForm.Icon
 
         Me.MessageLabel.Text = Description
         Select Case Buttons

@@ -19,7 +19,7 @@ Public Class frmMain
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         Get
             Dim cp As System.Windows.Forms.CreateParams = MyBase.CreateParams
-            If EnvironmentInfo.IsDropShadowSupported() And Not EnvironmentInfo.IsTerminalSession() Then
+            If EnvironmentInfo.IsDropShadowSupported() And Not EnvironmentInfo.IsRemoteSession() Then
                 cp.ClassStyle = cp.ClassStyle Or &H20000
             End If
             Return cp
@@ -50,7 +50,7 @@ Public Class frmMain
             cm.Display("Database error: " & vbNewLine & vbNewLine, 4, "Database Error - Duplicate Checker Will Now Quit", 0)
             Do
                 System.Windows.Forms.Application.DoEvents()
-            Loop Until cm.Results <> String.Empty
+            Loop Until cm.Results <> 0
             If cm.Results = MsgBoxResult.Yes Then
                 If System.IO.File.Exists(System.AppDomain.CurrentDomain.BaseDirectory & pDBFileName) = True Then
 
@@ -94,12 +94,12 @@ Public Class frmMain
         If New DirectoryInfo(System.AppDomain.CurrentDomain.BaseDirectory & "Backups").Exists = False Then
             System.IO.Directory.CreateDirectory(System.AppDomain.CurrentDomain.BaseDirectory & "Backups")
         End If
-        cGlobal.SaveActivePrices()
-        If goDs.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then ofrmSplash.Show()
-        If goDs.Tables(DB.tLog).Rows.Count > 0 Then
+        Globals.SaveActivePrices()
+        If AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then ofrmSplash.Show()
+        If AppData.e_Read.Tables(DB.tLog).Rows.Count > 0 Then
             Dim i As Integer
-            For i = 0 To goDs.Tables(DB.tLog).Rows.Count - 1
-                goDs.Tables(DB.tLog).Rows(i)("Temp") = String.Empty
+            For i = 0 To AppData.e_Read.Tables(DB.tLog).Rows.Count - 1
+                AppData.e_Read.Tables(DB.tLog).Rows(i)("Temp") = String.Empty
             Next
         End If
         '### Cleanup Session items in LogTbale if necessary
@@ -130,7 +130,7 @@ Public Class frmMain
         End If
 
         '### Wait for either splash to finish or update to finish (if bInitWithUpdate true)
-        If goDs.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then
+        If AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then
 
             ofrmSplash = Nothing
         End If
@@ -179,9 +179,9 @@ Public Class frmMain
                 auction = lstLog.Items(s).SubItems(1).Text
                 loc = InStr(1, auction, """", CompareMethod.Binary)
                 If loc > 0 Then
-                    Dim xloc As Integer = InStr(loc, auction, """", CompareMethod.Binary)
+                    Dim xloc As Integer = InStr(loc + 1, auction, """", CompareMethod.Binary)
                     If xloc > 0 Then
-                        auction = Mid(auction, loc, xloc - loc + 4)
+                        auction = Mid(auction, loc + 1, xloc - loc - 1)
                         SystemHelper.OpenFileOrFolder(auction)
                     End If
                 End If
@@ -229,7 +229,7 @@ Public Class frmMain
             Me.TopMost = False
         End If
 
-        If goDs.Tables(DB.tFormInfo).Rows(0)(DB.cUseAutoChecking) = True Then
+        If AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cUseAutoChecking) = True Then
             SystemHelper.CheckLicenseExpiry()
             tmrUpdateCheck.Enabled = True
         End If
@@ -241,9 +241,9 @@ Public Class frmMain
         Dim auction As String = gMainForm.DesktopPopup.Text
         Dim loc As Integer = InStr(1, auction, """", CompareMethod.Binary)
         If loc > 0 Then
-            Dim xloc As Integer = InStr(loc, auction, """", CompareMethod.Binary)
+            Dim xloc As Integer = InStr(loc + 1, auction, """", CompareMethod.Binary)
             If xloc > 0 Then
-                auction = Mid(auction, loc, xloc - loc + 4)
+                auction = Mid(auction, loc + 1, xloc - loc - 1)
                 Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & auction)
             End If
         End If
@@ -382,7 +382,7 @@ Public Class frmMain
         Dim iHours As Integer
         If bUpdateOnLoad = True Then
             iStartupDelay = iStartupDelay + 1
-            Dim sFreq As String = goDs.Tables(DB.tFormInfo).Rows(0)(DB.cAutoCheckFrequency).ToString
+            Dim sFreq As String = AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cAutoCheckFrequency).ToString
             Select Case sFreq
                 Case TCF.OneM
                     iHours = 1

@@ -17,7 +17,7 @@ Public Class frmSettings
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         Get
             Dim cp As System.Windows.Forms.CreateParams = MyBase.CreateParams
-            If EnvironmentInfo.Windows_XP_OrHigher() And Not EnvironmentInfo.SkinningDisabled() Then
+            If EnvironmentInfo.IsDropShadowSupported() And Not EnvironmentInfo.IsRemoteSession() Then
                 ' &H20000 is the Win32 CS_DROPSHADOW class style. It is added only on Windows XP
                 ' or later and only when skinning is not disabled.
                 cp.ClassStyle = cp.ClassStyle Or &H20000
@@ -42,7 +42,7 @@ Public Class frmSettings
     Private ldOldData As DataSet
     Private Sub frmSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set form's Icon
-        Me.Icon = AppState.gclProgram.Icon
+        Me.Icon = gMainForm.Icon
 
         ' Set other stuff
         Me.HideLabel.Size = New Size(Me.SettingsTabs.Size.Width, 5)
@@ -563,7 +563,7 @@ Public Class frmSettings
     Private Sub frmSettings_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' This runs on every close, including the title-bar close, which neither saves nor
         ' restores ldOldData.
-        AppState.Load_Settings = False
+        gInSplash = False
     End Sub
 
 #Region "Proxy Tab"
@@ -684,8 +684,8 @@ Public Class frmSettings
         End If
 
         SystemHelper.WriteLogFile(StringTable.GetString(-1273502262), str, True)
-        AppState.gFrmDupliChecker.gtxShow(StringTable.GetString(-1273502275) & str, 3, -1)
-        AppState.gFrmDupliChecker.gtxShow(StringTable.GetString(-1273502330), 3, -1)
+        clsIEDocument.SetTextEx(StringTable.GetString(-1273502275) & str, 3, -1)
+        clsIEDocument.SetTextEx(StringTable.GetString(-1273502330), 3, -1)
     End Sub
 
     Private Sub EmailServerPortText_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmailServerPortText.MouseEnter

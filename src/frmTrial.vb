@@ -19,7 +19,7 @@ Public Class frmTrial
     ''' use.
     ''' </summary>
     Private Function IncDays() As Integer
-        Dim strPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System) & "\" & AppState.gl.eg("21eB4C2CEA935600")
+        Dim strPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System) & "\" & AppState.Encryption.Decrypt("21eB4C2CEA935600")
         Dim strDays As String
         Dim dtmBase, dtmLastUsed As Date
         Dim intPosition As Integer
@@ -31,7 +31,7 @@ Public Class frmTrial
             objWriter = New System.IO.StreamWriter(objFile)
             ' On first run the first and last dates are both now, so the result is 1.
             strDays = Format$(CStr(Now) & "|" & CStr(Now), "")
-            strDays = AppState.gl.ef(strDays)
+            strDays = AppState.Encryption.Encrypt(strDays)
             objWriter.Write(strDays)
             objWriter.Close()
             objFile.Close()
@@ -40,7 +40,7 @@ Public Class frmTrial
         Dim objReader As System.IO.StreamReader = System.IO.File.OpenText(strPath)
         strDays = objReader.ReadLine
         objReader.Close()
-        strDays = AppState.gl.eg(strDays)
+        strDays = AppState.Encryption.Decrypt(strDays)
 
         ' The stored text is the first date, a separator, then the last-use date.
         intPosition = InStr(1, strDays, "|", vbBinaryCompare)
@@ -55,7 +55,7 @@ Public Class frmTrial
         objFile = New System.IO.FileStream(strPath, IO.FileMode.Create, IO.FileAccess.Write)
         objWriter = New System.IO.StreamWriter(objFile)
         strDays = dtmBase & "|" & CStr(Now)
-        objWriter.Write(AppState.gl.ef(strDays))
+        objWriter.Write(AppState.Encryption.Encrypt(strDays))
         objWriter.Close()
         objFile.Close()
 
@@ -74,8 +74,8 @@ Public Class frmTrial
     End Function
 
     Private Sub frmTrial_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = AppState.go.Icon
-        Me.Text = AppState.go.Text & "BC9E477b"
+        Me.Icon = gMainForm.Icon
+        Me.Text = gMainForm.Text & "BC9E477b"
         Me.Cursor = Cursors.WaitCursor
         Dim intDays As Integer = IncDays()
         ' From day 16 the evaluate button stays disabled, so every way out ends the program.
