@@ -37,17 +37,17 @@ Module DuplicateScanner
                 ' keeping it above other windows.
                 frmSettings.TopMost = True
                 frmSettings.TopMost = False
+                For t As Integer = 0 To frmSettings.SettingsTabs.TabPages.Count - 1
+                    If frmSettings.SettingsTabs.TabPages(t).Text = "Duplication Page Title" Then
+                        frmSettings.SettingsTabs.SelectedTab = frmSettings.SettingsTabs.TabPages(t)
+                    End If
+                Next
 
                 ' This loop only ends once gInSplash is set back to False elsewhere.
                 Do
                     Windows.Forms.Application.DoEvents()
                 Loop Until gInSplash = False
 
-                For t As Integer = 0 To frmSettings.SettingsTabs.TabPages.Count - 1
-                    If frmSettings.SettingsTabs.TabPages(t).Text = "Duplication Page Title" Then
-                        frmSettings.SettingsTabs.SelectedTab = frmSettings.SettingsTabs.TabPages(t)
-                    End If
-                Next
             End If
 
             _AlreadyRunning = False

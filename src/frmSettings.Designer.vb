@@ -55,6 +55,9 @@ Partial Class frmSettings
     Friend WithEvents MonitoringLabel As System.Windows.Forms.Label
     Friend WithEvents MonitoringListBox As System.Windows.Forms.GroupBox
     Friend WithEvents MonitoringList As System.Windows.Forms.CheckedListBox
+    Friend WithEvents MonitoringTab As System.Windows.Forms.TabPage
+    Friend WithEvents AddWebsiteButton As System.Windows.Forms.Button
+    Friend WithEvents RemoveWebsiteButton As System.Windows.Forms.Button
     Friend WithEvents IntervalsTab As System.Windows.Forms.TabPage
     Friend WithEvents IntervalsDescriptionBox As System.Windows.Forms.GroupBox
     Friend WithEvents IntervalsDescriptionLabel As System.Windows.Forms.Label
@@ -188,6 +191,9 @@ Partial Class frmSettings
         Me.MonitoringLabel = New System.Windows.Forms.Label
         Me.MonitoringListBox = New System.Windows.Forms.GroupBox
         Me.MonitoringList = New System.Windows.Forms.CheckedListBox
+        Me.MonitoringTab = New System.Windows.Forms.TabPage
+        Me.AddWebsiteButton = New System.Windows.Forms.Button
+        Me.RemoveWebsiteButton = New System.Windows.Forms.Button
         Me.LogTab.SuspendLayout()
         Me.LogDescriptionBox.SuspendLayout()
         Me.LogLinesBox.SuspendLayout()
@@ -641,6 +647,7 @@ Partial Class frmSettings
         Me.SettingsTabs.Controls.Add(Me.IntervalsTab)
         Me.SettingsTabs.Controls.Add(Me.TextMessagingTab)
         Me.SettingsTabs.Controls.Add(Me.MailTab)
+        Me.SettingsTabs.Controls.Add(Me.MonitoringTab)
         Me.SettingsTabs.ItemSize = New System.Drawing.Size(20, 21)
         Me.SettingsTabs.Location = New System.Drawing.Point(152, 0)
         Me.SettingsTabs.Name = "Pane"
@@ -1009,6 +1016,8 @@ Partial Class frmSettings
         'MonitoringListBox
         '
         Me.MonitoringListBox.Controls.Add(Me.MonitoringList)
+        Me.MonitoringListBox.Controls.Add(Me.AddWebsiteButton)
+        Me.MonitoringListBox.Controls.Add(Me.RemoveWebsiteButton)
         Me.MonitoringListBox.Location = New System.Drawing.Point(4, 1)
         Me.MonitoringListBox.Name = "GroupBox10"
         Me.MonitoringListBox.Size = New System.Drawing.Size(344, 151)
@@ -1020,8 +1029,37 @@ Partial Class frmSettings
         '
         Me.MonitoringList.Location = New System.Drawing.Point(8, 16)
         Me.MonitoringList.Name = "CheckedListBox1"
-        Me.MonitoringList.Size = New System.Drawing.Size(328, 109)
+        Me.MonitoringList.Size = New System.Drawing.Size(328, 94)
         Me.MonitoringList.TabIndex = 0
+        '
+        'AddWebsiteButton
+        '
+        Me.AddWebsiteButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.AddWebsiteButton.Location = New System.Drawing.Point(8, 118)
+        Me.AddWebsiteButton.Name = "cmdWebsiteAdd"
+        Me.AddWebsiteButton.Size = New System.Drawing.Size(64, 24)
+        Me.AddWebsiteButton.TabIndex = 1
+        Me.AddWebsiteButton.Text = "A&dd"
+        '
+        'RemoveWebsiteButton
+        '
+        Me.RemoveWebsiteButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.RemoveWebsiteButton.Location = New System.Drawing.Point(78, 118)
+        Me.RemoveWebsiteButton.Name = "cmdWebsiteRemove"
+        Me.RemoveWebsiteButton.Size = New System.Drawing.Size(64, 24)
+        Me.RemoveWebsiteButton.TabIndex = 2
+        Me.RemoveWebsiteButton.Text = "&Remove"
+        '
+        'MonitoringTab
+        '
+        Me.MonitoringTab.Controls.Add(Me.MonitoringBox)
+        Me.MonitoringTab.Controls.Add(Me.MonitoringListBox)
+        Me.MonitoringTab.Location = New System.Drawing.Point(4, 25)
+        Me.MonitoringTab.Name = "MonitoringTab"
+        Me.MonitoringTab.Size = New System.Drawing.Size(352, 331)
+        Me.MonitoringTab.TabIndex = 18
+        Me.MonitoringTab.Text = "Duplication Page Title"
+        Me.MonitoringTab.UseVisualStyleBackColor = True
         '
         'frmSettings
         '

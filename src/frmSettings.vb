@@ -129,6 +129,9 @@ Public Class frmSettings
                 ' Load Internet Info
                 InternetDescriptionLabel.Text = "Test whether there is a valid internet connection."
 
+            Case "Duplication Page Title"
+                Me.MonitoringLabel.Text = "The websites whose page titles are checked for duplicates. Add the address of each site's home page."
+
             Case "E-Mail"
                 EmailNameText_MouseEnter(sender, e)
                 Me.EmailNameText.Focus()
@@ -335,6 +338,46 @@ Public Class frmSettings
         End If
     End Sub
 
+    ' Loads the website entries into the website list
+    Public Sub ShowWebsites()
+        MonitoringList.Items.Clear()
+        Dim i As Integer
+        For i = 0 To AppData.e_Read.Tables(_Websites_Table).Rows.Count - 1
+            MonitoringList.Items.Add(AppData.e_Read.Tables(_Websites_Table).Rows(i).Item("Website_URL"))
+        Next i
+        RemoveWebsiteButton.Enabled = MonitoringList.Items.Count > 0
+        If MonitoringList.Items.Count > 0 Then MonitoringList.SelectedIndex = 0
+    End Sub
+
+    ' Add website entry
+    Private Sub cmdWebsiteAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddWebsiteButton.Click
+        Dim retval As String
+        retval = Trim(InputBox("What is the address of the website's home page?", "A&dd", "http://"))
+        ' Like account names, entries are kept unique, so Remove can find rows by address.
+        If retval <> String.Empty And retval <> "http://" Then
+            If AppData.Find_Database_Item(_Websites_Table, "Website_URL", retval) > -1 Then
+                MsgBox("This website has already been added.", , "A&dd")
+            Else
+                AppData.e_Read.Tables(_Websites_Table).Rows.Add(retval)
+                ShowWebsites()
+                MonitoringList.SelectedIndex = MonitoringList.Items.Count - 1
+            End If
+        End If
+    End Sub
+
+    ' Remove website entry
+    Private Sub cmdWebsiteRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveWebsiteButton.Click
+        If MonitoringList.SelectedIndex = -1 Then
+            Beep() : Exit Sub
+        End If
+
+        Dim i As Integer = MonitoringList.SelectedIndex
+        AppData.e_Read.Tables(_Websites_Table).Rows(AppData.Find_Database_Item(_Websites_Table, "Website_URL", MonitoringList.SelectedItem)).Delete()
+        AppData.e_Read.Tables(_Websites_Table).AcceptChanges()
+        ShowWebsites()
+        If MonitoringList.Items.Count > 0 Then MonitoringList.SelectedIndex = Math.Max(0, i - 1)
+    End Sub
+
 #Region "Load Settings"
     Private Sub xLoadLists()
         ldLoading = True
@@ -372,6 +415,7 @@ Public Class frmSettings
         OptionsTree.Nodes.Add("eBay Accounts")
         OptionsTree.Nodes.Add("Internet")
         OptionsTree.Nodes(2).Nodes.Add("Proxy")
+        OptionsTree.Nodes.Add("Duplication Page Title")
         OptionsTree.ExpandAll()
 
         ' Load intervals
@@ -387,6 +431,7 @@ Public Class frmSettings
 
         ' Load eBay accounts
         ShowAccounts()
+        ShowWebsites()
 
         'Load cellular providers
         CellularProviderCombo.Items.Clear()

@@ -10,6 +10,11 @@ Imports System.Diagnostics
 Public Module TestHost
 
     Public ReadOnly DataFile As String = AppDomain.CurrentDomain.BaseDirectory & pDBFileName
+    ''' <summary>
+    ''' The folder the program writes its files in (under the test runner, BaseDirectory has no
+    ''' closing separator).
+    ''' </summary>
+    Public ReadOnly ProgramFolder As String = Path.GetDirectoryName(DataFile)
     Public Const InternetPort As Integer = 18899
     Public Const SmtpPort As Integer = 18825
     Private Internet As Process
@@ -43,7 +48,7 @@ Public Module TestHost
     ''' </summary>
     Public Sub UseInternet()
         If Internet Is Nothing Then
-            Internet = StartPython(Path.Combine(RepoFolder(), "stubs", "internet.py") & " " & InternetPort)
+            Internet = StartPython(Path.Combine(RepoFolder(), "stubs", "internet.py") & " " & InternetPort, InternetPort, False)
         End If
         Options()("eBayUseWPs") = "True"
         Options()("ProxyAddress") = "127.0.0.1"
@@ -55,7 +60,7 @@ Public Module TestHost
     ''' </summary>
     Public Sub UseSmtp()
         If Smtp Is Nothing Then
-            Smtp = StartPython("-u -m smtpd -n -c DebuggingServer 127.0.0.1:" & SmtpPort)
+            Smtp = StartPython("-u -m smtpd -n -c DebuggingServer 127.0.0.1:" & SmtpPort, SmtpPort, True)
             AddHandler Smtp.OutputDataReceived, Sub(sender, e)
                                                     SyncLock Mails
                                                         Mails.AppendLine(e.Data)
@@ -82,15 +87,25 @@ Public Module TestHost
         Loop
     End Function
 
-    Private Function StartPython(ByVal arguments As String) As Process
+    ''' <summary>
+    ''' Starts a Python server and waits until it takes connections; it ends with the tests.
+    ''' </summary>
+    Private Function StartPython(ByVal arguments As String, ByVal port As Integer, ByVal readOutput As Boolean) As Process
         Dim info As New ProcessStartInfo("python3", arguments)
         info.UseShellExecute = False
-        info.RedirectStandardOutput = True
-        info.RedirectStandardError = True
+        info.RedirectStandardOutput = readOutput
         Dim started As Process = Process.Start(info)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(sender, e) If Not started.HasExited Then started.Kill()
-        Threading.Thread.Sleep(1500)
-        Return started
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub(sender, e) If Not started.HasExited Then started.Kill()
+        Dim until As Date = Now.AddSeconds(15)
+        Do
+            Try
+                Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
+                End Using
+                Return started
+            Catch ex As Net.Sockets.SocketException When Now < until
+                Threading.Thread.Sleep(100)
+            End Try
+        Loop
     End Function
 
 End Module

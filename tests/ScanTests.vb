@@ -1,0 +1,87 @@
+Public Class ScanTests
+
+    Private Function ResultRows() As List(Of String)
+        Dim rows As New List(Of String)
+        For Each item As ListViewItem In gMainForm.lstAuctions.Items
+            rows.Add(If(item.SubItems.Count > 1, item.Text & " | " & item.SubItems(1).Text, String.Empty))
+        Next
+        Return rows
+    End Function
+
+    Private Function LogLines() As String
+        Dim text As New System.Text.StringBuilder
+        For Each row As DataRow In AppData.e_Read.Tables("Log").Rows
+            text.AppendLine(CStr(row("Entry")))
+        Next
+        Return text.ToString
+    End Function
+
+    Private Sub ScanSite(ByVal url As String)
+        TestHost.StartProgram()
+        TestHost.UseInternet()
+        AppData.e_Read.Tables("Websites").Rows.Add(url)
+        DuplicateScanner.Scan()
+    End Sub
+
+    <Fact>
+    Public Sub AScanListsEveryPairAcrossResultPages()
+        ScanSite("http://www.sample.test/")
+
+        Assert.Equal(New List(Of String) From {
+            "http://www.sample.test/widgets/blue-large.html | Blue Widget",
+            "http://www.sample.test/widgets/blue.html | Blue Widget",
+            "",
+            "http://www.sample.test/gadgets/e.html | Gadgets & Gizmos",
+            "http://www.sample.test/gadgets/a.html | Gadgets & Gizmos",
+            "",
+            "http://www.sample.test/news.html | Contact Us",
+            "http://www.sample.test/contact.html | Contact Us",
+            "",
+            "http://www.sample.test/widgets/blue-small.html | blue widget",
+            "http://www.sample.test/widgets/blue.html | Blue Widget"}, ResultRows())
+        Assert.Contains("4" & _Duplicate_Title & GetPluralSuffix(4) & _Duplicates_Among & "14" & _Titles_Checked & GetPluralSuffix(14) & _End_Of_Result, LogLines())
+        Assert.Contains("""http://www.sample.test/news.html"", Contact Us", LogLines())
+        Assert.True(gGlobalFoundDuplicated)
+    End Sub
+
+    <Fact>
+    Public Sub AHomePageWithoutATitleStopsTheRun()
+        ScanSite("http://notitle.sample.test/")
+
+        Assert.Empty(ResultRows())
+        Assert.Contains(_Home_Page_Title_NotFound, LogLines())
+        Assert.DoesNotContain("[Page 1]", LogLines())
+    End Sub
+
+    <Fact>
+    Public Sub AResultPageWithoutEntriesSavesItsSourceAndStops()
+        For Each old As String In Directory.GetFiles(TestHost.ProgramFolder, "*" & _Page_Log_File & "*")
+            File.Delete(old)
+        Next
+        ScanSite("http://new.sample.test/")
+
+        Dim saved As String = Directory.GetFiles(TestHost.ProgramFolder, "*" & _Page_Log_File & "*").Single
+        Assert.Contains("site:http://new.sample.test/", File.ReadAllText(saved))
+        Assert.Contains(_Page_Source_Saved_In & Path.GetFileName(saved).Substring(Path.GetFileName(TestHost.ProgramFolder).Length + StringTable.GetString(-1273528243).Length), LogLines())
+        Assert.Contains(_Duplicate_Title_in, gPopup.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ReportMailsGoOutOnlyWhenSwitchedOn()
+        ScanSite("http://www.sample.test/")
+        TestHost.UseSmtp()
+        Options()(_Report_Email_Column) = "copy@sample.test"
+        DuplicateScanner.Scan()
+
+        Options()("Enable_Duplication_Email") = "True"
+        Options()("Enable_Dup_Email") = "True"
+        DuplicateScanner.Scan()
+
+        Dim mails As String = TestHost.ReceivedMail(_Duplicates_Among)
+        Assert.Equal(3, Split(mails, "MESSAGE FOLLOWS").Length - 1)
+        Assert.Contains("To: copy@sample.test", mails)
+        Assert.Contains("<table", mails)
+        Assert.Contains(_Result_Found_Duplications & "4" & _Duplicate_Title, mails)
+    End Sub
+
+End Class
