@@ -1023,7 +1023,7 @@ Partial Class frmSettings
         Me.MonitoringListBox.Size = New System.Drawing.Size(344, 151)
         Me.MonitoringListBox.TabIndex = 11
         Me.MonitoringListBox.TabStop = False
-        Me.MonitoringListBox.Text = "Notifications"
+        Me.MonitoringListBox.Text = "Websites"
         '
         'MonitoringList
         '
