@@ -60,7 +60,7 @@ Public Module TestHost
     ''' </summary>
     Public Sub UseSmtp()
         If Smtp Is Nothing Then
-            Smtp = StartPython("-u -m smtpd -n -c DebuggingServer 127.0.0.1:" & SmtpPort, SmtpPort, True)
+            Smtp = StartPython("-u -W ignore -m smtpd -n -c DebuggingServer 127.0.0.1:" & SmtpPort, SmtpPort, True)
             AddHandler Smtp.OutputDataReceived, Sub(sender, e)
                                                     SyncLock Mails
                                                         Mails.AppendLine(e.Data)
