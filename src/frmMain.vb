@@ -307,7 +307,7 @@ Public Class frmMain
         Globals.ClearEBayLog()
     End Sub
     Private Sub ShowEBayResponsesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowEBayResponsesToolStripMenuItem.Click
-        SystemHelper.OpenFileOrFolder(System.AppDomain.CurrentDomain.BaseDirectory & """")
+        SystemHelper.OpenFileOrFolder(System.AppDomain.CurrentDomain.BaseDirectory)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
