@@ -323,7 +323,7 @@ Public Class frmMain
         End If
         CloseDB()
         gInSplash = False
-        Application.Exit()
+        Application.ExitThread()
 
     End Sub
     Private Sub ShowOptions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click

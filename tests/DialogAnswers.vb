@@ -1,6 +1,7 @@
 ''' <summary>
-''' Answers the modal dialogs a test opens: each answer goes to the next dialog that shows, its
-''' text typed into the dialog's text box (when it has one) and its OK (accept) button pressed.
+''' Answers the dialogs a test opens, in turn. A plain answer goes to the next modal dialog: it is
+''' typed into the dialog's text box (when it has one) and its OK (accept) button pressed. An
+''' answer "[Text]" presses the button of that text on any shown window, once it is enabled.
 ''' </summary>
 Public Class DialogAnswers
     Implements IDisposable
@@ -17,6 +18,18 @@ Public Class DialogAnswers
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         If Answers.Count = 0 Then Exit Sub
+        If Answers.Peek.StartsWith("[") Then
+            For Each window As Form In Application.OpenForms
+                For Each button As Button In AllControls(window).OfType(Of Button)()
+                    If "[" & button.Text.Replace("&", "") & "]" = Answers.Peek And window.Visible And button.Enabled Then
+                        Seen.Add(window.Text & ": " & Answers.Dequeue)
+                        button.PerformClick()
+                        Exit Sub
+                    End If
+                Next
+            Next
+            Exit Sub
+        End If
         For Each dialog As Form In Application.OpenForms
             If dialog.Modal And dialog.Visible Then
                 Dim text As String = Answers.Dequeue
