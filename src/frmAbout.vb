@@ -27,7 +27,7 @@ Public Class frmAbout
         Me.Icon = gMainForm.Icon
         Me.Text = "About " & gMainForm.Text
         Me.NameLabel.Text = gMainForm.Text
-        Me.VersionLabel.Text = "Version " & Application.ProductVersion
+        Me.VersionLabel.Text = "Version " & GetType(frmAbout).Assembly.GetName().Version.ToString
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
