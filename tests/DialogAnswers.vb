@@ -9,6 +9,10 @@ Public Class DialogAnswers
     Private ReadOnly Answers As Queue(Of String)
     Private ReadOnly Watch As New Timer With {.Interval = 200}
     Public ReadOnly Seen As New List(Of String)
+    ''' <summary>
+    ''' The texts of each window answered, its controls' texts joined by " | ".
+    ''' </summary>
+    Public ReadOnly Texts As New List(Of String)
 
     Public Sub New(ByVal ParamArray answers() As String)
         Me.Answers = New Queue(Of String)(answers)
@@ -23,6 +27,7 @@ Public Class DialogAnswers
                 For Each button As Button In AllControls(window).OfType(Of Button)()
                     If "[" & button.Text.Replace("&", "") & "]" = Answers.Peek And window.Visible And button.Enabled Then
                         Seen.Add(window.Text & ": " & Answers.Dequeue)
+                        Texts.Add(String.Join(" | ", AllTexts(window)))
                         button.PerformClick()
                         Exit Sub
                     End If
