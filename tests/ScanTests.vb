@@ -84,4 +84,20 @@ Public Class ScanTests
         Assert.Contains(_Result_Found_Duplications & "4" & _Duplicate_Title, mails)
     End Sub
 
+    <Fact>
+    Public Sub TheTimerChecksAtTheChosenInterval()
+        TestHost.StartProgram()
+        TestHost.UseInternet()
+        AppData.e_Read.Tables("Websites").Rows.Add("http://www.sample.test/")
+        Options()(DB.cAutoCheckFrequency) = TCF.TwoM
+        ' As the start leaves it: checks begin once the window has loaded.
+        GetType(frmMain).GetField("bUpdateOnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(gMainForm, True)
+        Dim tick As Reflection.MethodInfo = GetType(frmMain).GetMethod("tmrCheckForNewOffers_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+        tick.Invoke(gMainForm, {Nothing, EventArgs.Empty})
+        Assert.Empty(ResultRows())
+        tick.Invoke(gMainForm, {Nothing, EventArgs.Empty})
+        Assert.Equal(11, ResultRows().Count)
+    End Sub
+
 End Class
