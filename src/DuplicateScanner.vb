@@ -47,7 +47,6 @@ Module DuplicateScanner
                 Do
                     Windows.Forms.Application.DoEvents()
                 Loop Until gInSplash = False
-
             End If
 
             _AlreadyRunning = False

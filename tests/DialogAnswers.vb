@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Answers the dialogs a test opens, in turn. A plain answer goes to the next modal dialog: it is
 ''' typed into the dialog's text box (when it has one) and its OK (accept) button pressed. An
-''' answer "[Text]" presses the button of that text on any shown window, once it is enabled.
+''' answer "[Text]" presses the shown button of that text on any shown window, once it is enabled.
 ''' </summary>
 Public Class DialogAnswers
     Implements IDisposable
@@ -25,10 +25,11 @@ Public Class DialogAnswers
         If Answers.Peek.StartsWith("[") Then
             For Each window As Form In Application.OpenForms
                 For Each button As Button In AllControls(window).OfType(Of Button)()
-                    If "[" & button.Text.Replace("&", "") & "]" = Answers.Peek And window.Visible And button.Enabled Then
+                    If "[" & button.Text.Replace("&", "") & "]" = Answers.Peek And window.Visible And button.Visible And button.Enabled Then
                         Seen.Add(window.Text & ": " & Answers.Dequeue)
                         Texts.Add(String.Join(" | ", AllTexts(window)))
-                        button.PerformClick()
+                        ' Pressed after this tick, so a dialog that the button opens does not hold the timer.
+                        window.BeginInvoke(New MethodInvoker(AddressOf button.PerformClick))
                         Exit Sub
                     End If
                 Next

@@ -100,4 +100,17 @@ Public Class ScanTests
         Assert.Equal(11, ResultRows().Count)
     End Sub
 
+    <Fact>
+    Public Sub WithoutWebsitesTheScanOpensSettingsOnTheWebsitesTab()
+        TestHost.StartProgram()
+
+        Using answers As New DialogAnswers("", "[Add]", "http://www.sample.test/", "[OK]")
+            DuplicateScanner.Scan()
+            Assert.Equal(4, answers.Seen.Count)
+        End Using
+
+        Assert.Equal(0, AppData.Find_Database_Item("Websites", "Website_URL", "http://www.sample.test/"))
+        Assert.Empty(ResultRows())
+    End Sub
+
 End Class
