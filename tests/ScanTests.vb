@@ -62,7 +62,8 @@ Public Class ScanTests
 
         Dim saved As String = Directory.GetFiles(TestHost.ProgramFolder, "*" & _Page_Log_File & "*").Single
         Assert.Contains("site:http://new.sample.test/", File.ReadAllText(saved))
-        Assert.Contains(_Page_Source_Saved_In & Path.GetFileName(saved).Substring(Path.GetFileName(TestHost.ProgramFolder).Length + StringTable.GetString(-1273528243).Length), LogLines())
+        Dim line As String = LogLines().Split(vbLf).Single(Function(l) l.StartsWith(_Page_Source_Saved_In)).Trim
+        Assert.EndsWith(line.Substring(_Page_Source_Saved_In.Length), saved)
         Assert.Contains(_Duplicate_Title_in, gPopup.Text)
     End Sub
 
