@@ -73,26 +73,16 @@ Namespace Global.DevelopedComponents.DesktopPopup
             CloseTimer = New Timer With {.Interval = Math.Max(1, milliseconds), .Enabled = True}
         End Sub
 
-        Public Sub HidePopup()
+        Private Sub HidePopup()
             If CloseTimer IsNot Nothing Then CloseTimer.Dispose() : CloseTimer = Nothing
             If PopupWindow IsNot Nothing Then PopupWindow.Dispose() : PopupWindow = Nothing
         End Sub
-
-        Public ReadOnly Property IsShowing As Boolean
-            Get
-                Return PopupWindow IsNot Nothing AndAlso PopupWindow.Visible
-            End Get
-        End Property
 
         Private Sub CloseTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles CloseTimer.Tick
             HidePopup()
         End Sub
 
         Private Sub Popup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PopupLabel.Click, PopupWindow.Click
-            PerformClick()
-        End Sub
-
-        Public Sub PerformClick()
             RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
     End Class
