@@ -143,11 +143,10 @@ Module Globals
     End Sub
 
     ''' <summary>
-    ''' Stores the values in force at the start, so a file read from an older version holds every
-    ''' column from then on.
+    ''' Keeps a copy of the data file as loaded at the start in the Backups folder, one a day.
     ''' </summary>
     Public Sub SaveActivePrices()
-        AppData.SaveStuff()
+        File.Copy(AppDomain.CurrentDomain.BaseDirectory & pDBFileName, AppDomain.CurrentDomain.BaseDirectory & "Backups\DBBackup" & Format(Now, "yyyyMMdd") & ".xml", True)
     End Sub
 #End Region
 

@@ -70,6 +70,8 @@ Public Class StartTests
 
         Assert.Equal("<DupChecker><Options>", File.ReadAllText(Directory.GetFiles(backups, "BadDBBackup*.mdf").Single))
         Assert.Equal("1000", Options()("LogMax"))
+        ' The fresh file is kept as the day's backup.
+        Assert.Single(Directory.GetFiles(backups, "DBBackup*.xml"))
     End Sub
 
     Private Function LoadTrial() As frmTrial
