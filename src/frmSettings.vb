@@ -372,8 +372,7 @@ Public Class frmSettings
         End If
 
         Dim i As Integer = MonitoringList.SelectedIndex
-        AppData.e_Read.Tables(_Websites_Table).Rows(AppData.Find_Database_Item(_Websites_Table, "Website_URL", MonitoringList.SelectedItem)).Delete()
-        AppData.e_Read.Tables(_Websites_Table).AcceptChanges()
+        AppData.e_Read.Tables(_Websites_Table).Rows.RemoveAt(AppData.Find_Database_Item(_Websites_Table, "Website_URL", MonitoringList.SelectedItem))
         ShowWebsites()
         If MonitoringList.Items.Count > 0 Then MonitoringList.SelectedIndex = Math.Max(0, i - 1)
     End Sub
