@@ -11,159 +11,95 @@ Module DuplicateScanner
 
     ''' <summary>
     ''' Guards against re-entry, since the DoEvents calls below let UI events call Scan again
-    ''' mid-run. Every exit path must reset this to False, or later calls return at once.
+    ''' mid-run. The Finally in Scan resets it to False on every exit, an exception's too, or
+    ''' later calls would return at once.
     ''' </summary>
     Private _AlreadyRunning As Boolean
     Public Sub Scan()
         If _AlreadyRunning = True Then Exit Sub
         _AlreadyRunning = True
+        Try
 
-        Dim foundCnt, RowIndex, LogIndex, i, Page As Integer
-        Dim StopScan, Duplicated As Boolean
-        Dim wsID, _PageTitle, Tmp, URL As String
-        Dim Items As New List(Of DuplicateEntry)
-        Dim ReportMsg As String = String.Empty
+            Dim foundCnt, RowIndex, LogIndex, i, Page As Integer
+            Dim StopScan, Duplicated As Boolean
+            Dim wsID, _PageTitle, Tmp, URL As String
+            Dim Items As New List(Of DuplicateEntry)
+            Dim ReportMsg As String = String.Empty
 
-        ' With no websites configured, the settings form is opened and Scan waits for it instead
-        ' of scanning.
-        If AppData.e_Read.Tables(_Websites_Table).Rows.Count = 0 Then
-            MsgBox("No website entries were Found. Please add some website entries before running this checker.", MsgBoxStyle.OkOnly, "No Website Found")
+            ' With no websites configured, the settings form is opened and Scan waits for it instead
+            ' of scanning.
+            If AppData.e_Read.Tables(_Websites_Table).Rows.Count = 0 Then
+                MsgBox("No website entries were Found. Please add some website entries before running this checker.", MsgBoxStyle.OkOnly, "No Website Found")
 
-            If gInSplash = False Then
-                Dim frmSettings As New DupChecker.frmSettings
-                gInSplash = True
-                frmSettings.Show()
-                ' Setting TopMost and clearing it again brings the form to the front without
-                ' keeping it above other windows.
-                frmSettings.TopMost = True
-                frmSettings.TopMost = False
-                For t As Integer = 0 To frmSettings.SettingsTabs.TabPages.Count - 1
-                    If frmSettings.SettingsTabs.TabPages(t).Text = "Duplication Page Title" Then
-                        frmSettings.SettingsTabs.SelectedTab = frmSettings.SettingsTabs.TabPages(t)
-                    End If
-                Next
-
-                ' This loop only ends once gInSplash is set back to False elsewhere.
-                Do
-                    Windows.Forms.Application.DoEvents()
-                Loop Until gInSplash = False
-            End If
-
-            _AlreadyRunning = False
-            Exit Sub
-        End If
-
-        gMainForm.lstAuctions.Items.Clear()
-        gGlobalFoundDuplicated = False
-
-        ' Items and ReportMsg are not reset here, so a title from an earlier website still
-        ' matches, and each e-mail body includes earlier websites' entries. Only the counters are
-        ' per website.
-        For index = 0 To AppData.e_Read.Tables(_Websites_Table).Rows.Count - 1
-            URL = CStr(AppData.e_Read.Tables(_Websites_Table).Rows(index).Item("Website_URL"))
-            Page = 1
-            TotalFound = 0
-            TotalCnt = 0
-            StopScan = False
-
-            clsIEDocument.Clear()
-            LogIndex = clsIEDocument.SetTextEx(_Keywords_Needed_For_The_Task & " " & URL & " ...", 1, -1)
-            AccountValidator.BuildDuplicatedTitleList(URL, False)
-
-            _PageTitle = PageFetcher.RequestPage("Home Page Title", URL)
-            _PageTitle = PageFetcher.RequestPage("Page Title", URL)
-
-            ' An empty or missing title ends the whole scan, so later websites in the table are
-            ' not checked.
-            If _PageTitle = String.Empty Or _PageTitle Is Nothing Then
-                clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, -1)
-                clsIEDocument.SetTextEx(_Home_Page_Title_Hint, 3, -1)
-                _AlreadyRunning = False
-                Exit Sub
-            Else
-                Do
-                    ' Up to four fetches (i = 0 to 3) per page. A response without "<title>" is
-                    ' retried, and only the fourth such miss logs the source and stops.
-                    For i = 0 To 3
-                        If i > 0 Then
-                            RowIndex = clsIEDocument.SetTextEx("[Page " & CStr(i) & "] of " & Page.ToString() & "]", 1, -1)
-                        Else
-                            RowIndex = clsIEDocument.SetTextEx("[Page " & Page.ToString() & "]", 1, -1)
-                        End If
-
-                        Tmp = PageFetcher.RequestPage("Page Content " & Page.ToString(), URL)
-                        foundCnt = InStr(1, Tmp, "<title>", CompareMethod.Binary)
-
-                        If foundCnt = 0 Then
-                            If i < 3 Then Continue For
-
-                            wsID = WriteLogFile(_Page_Log_File, Tmp, True)
-                            clsIEDocument.Clear()
-                            clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
-                            clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
-                            clsIEDocument.SetTextEx(_Empty_String, 3, -1)
-                            clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
-                            clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                            gPopup.ShowPopup(_Duplicate_Title_in & wsID & _End_Brace_Sign & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
-                            _AlreadyRunning = False
-                            Exit Sub
-                        Else
-                            Len(Tmp)
-                            ' Parsing starts only from a response that has both "<title>" and the
-                            ' _No_More_Results marker.
-                            If InStr(1, Tmp, _No_More_Results, CompareMethod.Binary) <> 0 Then
-                                GoTo parseSnippet
-                            End If
+                If gInSplash = False Then
+                    Dim frmSettings As New DupChecker.frmSettings
+                    gInSplash = True
+                    frmSettings.Show()
+                    ' Setting TopMost and clearing it again brings the form to the front without
+                    ' keeping it above other windows.
+                    frmSettings.TopMost = True
+                    frmSettings.TopMost = False
+                    For t As Integer = 0 To frmSettings.SettingsTabs.TabPages.Count - 1
+                        If frmSettings.SettingsTabs.TabPages(t).Text = "Duplication Page Title" Then
+                            frmSettings.SettingsTabs.SelectedTab = frmSettings.SettingsTabs.TabPages(t)
                         End If
                     Next
 
-                    ' Reached only when all four fetches had "<title>" but none had the marker.
-                    wsID = WriteLogFile(_Page_Log_File, Tmp, True)
-                    clsIEDocument.Clear()
-                    clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
-                    clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
-                    clsIEDocument.SetTextEx(_Empty_String, 3, -1)
-                    clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
-                    clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                    gPopup.ShowPopup(_Duplicate_Title_in & wsID & _End_Brace_Sign & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
-                    _AlreadyRunning = False
-
-                    Exit Sub
-
-parseSnippet:
+                    ' This loop only ends once gInSplash is set back to False elsewhere.
                     Do
-                        ' Each _No_More_Results occurrence starts one entry. The search begins
-                        ' after the previous hit, and the loop ends when InStr returns 0.
-                        foundCnt = InStr(foundCnt + 1, Tmp, _No_More_Results, CompareMethod.Binary)
-                        Dim aTxt As String = String.Empty
-                        Dim tTitle As String = String.Empty
+                        Windows.Forms.Application.DoEvents()
+                    Loop Until gInSplash = False
+                End If
 
-                        If foundCnt > 0 Then
-                            Dim found2nd As Integer = InStr(foundCnt, Tmp, "<a", CompareMethod.Binary)
-                            Dim foundEnd As Integer
+                _AlreadyRunning = False
+                Exit Sub
+            End If
 
-                            If found2nd > 0 Then
-                                foundEnd = InStr(found2nd + 7, Tmp, ">", CompareMethod.Binary)
-                                If foundEnd > 0 Then aTxt = Mid(Tmp, found2nd + 7, foundEnd - found2nd - 7)
+            gMainForm.lstAuctions.Items.Clear()
+            gGlobalFoundDuplicated = False
+
+            ' Items, ReportMsg and the counters are per website, so a title matches only pages of
+            ' its own site, and each e-mail body holds that website's entries alone.
+            For index = 0 To AppData.e_Read.Tables(_Websites_Table).Rows.Count - 1
+                URL = CStr(AppData.e_Read.Tables(_Websites_Table).Rows(index).Item("Website_URL"))
+                Page = 1
+                TotalFound = 0
+                TotalCnt = 0
+                StopScan = False
+                Items.Clear()
+                ReportMsg = String.Empty
+
+                clsIEDocument.Clear()
+                LogIndex = clsIEDocument.SetTextEx(_Keywords_Needed_For_The_Task & " " & URL & " ...", 1, -1)
+                AccountValidator.BuildDuplicatedTitleList(URL, False)
+
+                _PageTitle = PageFetcher.RequestPage("Home Page Title", URL)
+                _PageTitle = PageFetcher.RequestPage("Page Title", URL)
+
+                ' An empty or missing title ends the whole scan, so later websites in the table are
+                ' not checked.
+                If _PageTitle = String.Empty Or _PageTitle Is Nothing Then
+                    clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, -1)
+                    clsIEDocument.SetTextEx(_Home_Page_Title_Hint, 3, -1)
+                    _AlreadyRunning = False
+                    Exit Sub
+                Else
+                    Do
+                        ' Up to four fetches (i = 0 to 3) per page. A response without "<title>" is
+                        ' retried, and only the fourth such miss logs the source and stops.
+                        For i = 0 To 3
+                            If i > 0 Then
+                                RowIndex = clsIEDocument.SetTextEx("[Page " & CStr(i) & "] of " & Page.ToString() & "]", 1, -1)
+                            Else
+                                RowIndex = clsIEDocument.SetTextEx("[Page " & Page.ToString() & "]", 1, -1)
                             End If
 
-                            found2nd = InStr(foundCnt + 1, Tmp, "<b>", CompareMethod.Binary)
-                            If found2nd > 0 Then
-                                foundEnd = InStr(found2nd, Tmp, "</b>", CompareMethod.Binary)
-                                If foundEnd > 0 Then
-                                    ' Title text starts 14 characters after "<b>" and ends before
-                                    ' "</b>". Example: "<b>" at 100 and "</b>" at 130 give
-                                    ' Mid(Tmp, 114, 16), the characters at 114 to 129.
-                                    tTitle = Mid(Tmp, found2nd + 14, foundEnd - found2nd - 14)
-                                    ' Decoded so that entity-encoded and plain forms of a title
-                                    ' compare equal.
-                                    tTitle = HttpUtility.HtmlDecode(tTitle)
-                                End If
-                            End If
+                            Tmp = PageFetcher.RequestPage("Page Content " & Page.ToString(), URL)
+                            foundCnt = InStr(1, Tmp, "<title>", CompareMethod.Binary)
 
-                            ' An entry missing its link or title stops the whole scan and saves
-                            ' the page source.
-                            If tTitle = String.Empty Or aTxt = String.Empty Then
+                            If foundCnt = 0 Then
+                                If i < 3 Then Continue For
+
                                 wsID = WriteLogFile(_Page_Log_File, Tmp, True)
                                 clsIEDocument.Clear()
                                 clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
@@ -175,91 +111,160 @@ parseSnippet:
                                 _AlreadyRunning = False
                                 Exit Sub
                             Else
-                                ' TotalCnt counts every parsed entry, duplicates included.
-                                TotalCnt = TotalCnt + 1
-                                Duplicated = False
-
-                                If Items.Count > 0 Then
-                                    For Each Item As DuplicateEntry In Items
-                                        ' Entries store the link in Title and the title in Link.
-                                        ' Titles match case-insensitively, and the same link
-                                        ' repeated is not a duplicate.
-                                        If Item.Link.ToLower = tTitle.ToLower And aTxt <> Item.Title Then
-                                            ' A blank row separates pairs in the list view, but
-                                            ' none is added before the first pair.
-                                            If TotalFound > 0 Then
-                                                gMainForm.lstAuctions.Items.Add(String.Empty)
-                                            End If
-
-                                            TotalFound = TotalFound + 1
-                                            Duplicated = True
-                                            gGlobalFoundDuplicated = True
-                                            gMainForm.lstAuctions.Items.Add(aTxt).SubItems.Add(tTitle)
-                                            gMainForm.lstAuctions.Items.Add(Item.Title).SubItems.Add(Item.Link)
-
-                                            clsIEDocument.SetTextEx(_Site_URL & aTxt & _CSV_Separator & tTitle, 3, -1)
-                                            clsIEDocument.SetTextEx(_Site_URL & Item.Title & _CSV_Separator & tTitle, 3, -1)
-                                            clsIEDocument.Clear()
-
-                                            ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & aTxt & Comma & tTitle & vbNewLine
-                                            ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & Item.Title & Comma & tTitle & vbNewLine
-                                        End If
-                                    Next
-                                End If
-
-                                ' Only entries not yet matched are stored. A title seen three
-                                ' times yields two pairs, each against its first occurrence.
-                                If Duplicated = False Then
-                                    Dim newItems As DuplicateEntry
-                                    newItems.Title = aTxt
-                                    newItems.Link = tTitle
-                                    Items.Add(newItems)
+                                Len(Tmp)
+                                ' Parsing starts only from a response that has both "<title>" and the
+                                ' _No_More_Results marker.
+                                If InStr(1, Tmp, _No_More_Results, CompareMethod.Binary) <> 0 Then
+                                    GoTo parseSnippet
                                 End If
                             End If
+                        Next
+
+                        ' Reached only when all four fetches had "<title>" but none had the marker.
+                        wsID = WriteLogFile(_Page_Log_File, Tmp, True)
+                        clsIEDocument.Clear()
+                        clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
+                        clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
+                        clsIEDocument.SetTextEx(_Empty_String, 3, -1)
+                        clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
+                        clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
+                        gPopup.ShowPopup(_Duplicate_Title_in & wsID & _End_Brace_Sign & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                        _AlreadyRunning = False
+
+                        Exit Sub
+
+parseSnippet:
+                        Do
+                            ' Each _No_More_Results occurrence starts one entry. The search begins
+                            ' after the previous hit, and the loop ends when InStr returns 0.
+                            foundCnt = InStr(foundCnt + 1, Tmp, _No_More_Results, CompareMethod.Binary)
+                            Dim aTxt As String = String.Empty
+                            Dim tTitle As String = String.Empty
+
+                            If foundCnt > 0 Then
+                                Dim found2nd As Integer = InStr(foundCnt, Tmp, "<a", CompareMethod.Binary)
+                                Dim foundEnd As Integer
+
+                                If found2nd > 0 Then
+                                    foundEnd = InStr(found2nd + 7, Tmp, ">", CompareMethod.Binary)
+                                    If foundEnd > 0 Then aTxt = Mid(Tmp, found2nd + 7, foundEnd - found2nd - 7)
+                                End If
+
+                                found2nd = InStr(foundCnt + 1, Tmp, "<b>", CompareMethod.Binary)
+                                If found2nd > 0 Then
+                                    foundEnd = InStr(found2nd, Tmp, "</b>", CompareMethod.Binary)
+                                    If foundEnd > 0 Then
+                                        ' Title text starts 14 characters after "<b>" and ends before
+                                        ' "</b>". Example: "<b>" at 100 and "</b>" at 130 give
+                                        ' Mid(Tmp, 114, 16), the characters at 114 to 129.
+                                        tTitle = Mid(Tmp, found2nd + 14, foundEnd - found2nd - 14)
+                                        ' Decoded so that entity-encoded and plain forms of a title
+                                        ' compare equal.
+                                        tTitle = HttpUtility.HtmlDecode(tTitle)
+                                    End If
+                                End If
+
+                                ' An entry missing its link or title stops the whole scan and saves
+                                ' the page source.
+                                If tTitle = String.Empty Or aTxt = String.Empty Then
+                                    wsID = WriteLogFile(_Page_Log_File, Tmp, True)
+                                    clsIEDocument.Clear()
+                                    clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
+                                    clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
+                                    clsIEDocument.SetTextEx(_Empty_String, 3, -1)
+                                    clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
+                                    clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
+                                    gPopup.ShowPopup(_Duplicate_Title_in & wsID & _End_Brace_Sign & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                                    _AlreadyRunning = False
+                                    Exit Sub
+                                Else
+                                    ' TotalCnt counts every parsed entry, duplicates included.
+                                    TotalCnt = TotalCnt + 1
+                                    Duplicated = False
+
+                                    If Items.Count > 0 Then
+                                        For Each Item As DuplicateEntry In Items
+                                            ' Entries store the link in Title and the title in Link.
+                                            ' Titles match case-insensitively, and the same link
+                                            ' repeated is not a duplicate.
+                                            If Item.Link.ToLower = tTitle.ToLower And aTxt <> Item.Title Then
+                                                ' A blank row separates pairs in the list view, but
+                                                ' none is added before the first pair.
+                                                If TotalFound > 0 Then
+                                                    gMainForm.lstAuctions.Items.Add(String.Empty)
+                                                End If
+
+                                                TotalFound = TotalFound + 1
+                                                Duplicated = True
+                                                gGlobalFoundDuplicated = True
+                                                gMainForm.lstAuctions.Items.Add(aTxt).SubItems.Add(tTitle)
+                                                gMainForm.lstAuctions.Items.Add(Item.Title).SubItems.Add(Item.Link)
+
+                                                clsIEDocument.SetTextEx(_Site_URL & aTxt & _CSV_Separator & tTitle, 3, -1)
+                                                clsIEDocument.SetTextEx(_Site_URL & Item.Title & _CSV_Separator & Item.Link, 3, -1)
+                                                clsIEDocument.Clear()
+
+                                                ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & aTxt & Comma & tTitle & vbNewLine
+                                                ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & Item.Title & Comma & Item.Link & vbNewLine
+                                            End If
+                                        Next
+                                    End If
+
+                                    ' Only entries not yet matched are stored. A title seen three
+                                    ' times yields two pairs, each against its first occurrence.
+                                    If Duplicated = False Then
+                                        Dim newItems As DuplicateEntry
+                                        newItems.Title = aTxt
+                                        newItems.Link = tTitle
+                                        Items.Add(newItems)
+                                    End If
+                                End If
+                            End If
+
+                            Windows.Forms.Application.DoEvents()
+
+                        Loop Until foundCnt = 0
+                        clsIEDocument.SetTextEx(_Empty_String, 1, RowIndex)
+
+                        ' Paging continues while the response contains _Only_Home_Page. Otherwise Page
+                        ' becomes 0 and ends the loop.
+                        If InStr(1, Tmp, _Only_Home_Page, CompareMethod.Binary) > 0 Then
+                            Page = Page + 1
+                        Else
+                            Page = 0
                         End If
 
-                        Windows.Forms.Application.DoEvents()
+                        If StopScan Then Page = 0
+                    Loop Until Page = 0
 
-                    Loop Until foundCnt = 0
-                    clsIEDocument.SetTextEx(_Empty_String, 1, RowIndex)
+                    clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
 
-                    ' Paging continues while the response contains _Only_Home_Page. Otherwise Page
-                    ' becomes 0 and ends the loop.
-                    If InStr(1, Tmp, _Only_Home_Page, CompareMethod.Binary) > 0 Then
-                        Page = Page + 1
+                    If TotalFound = 0 Then
+                        clsIEDocument.SetTextEx(_No_Duplicates_Found & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result, 2, -1)
                     Else
-                        Page = 0
+                        gPopup.ShowPopup(TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound) & _Duplicates_Among & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result, gPopup.PopupImages, 8000)
+                        clsIEDocument.SetTextEx(TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound) & _Duplicates_Among & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result, 2, -1)
+                        ReportMsg = ReportMsg & vbNewLine & br & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound) & _Duplicates_Among & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result
                     End If
 
-                    If StopScan Then Page = 0
-                Loop Until Page = 0
+                    If TotalFound > 0 Then
+                        ' The two mail settings are checked separately, so both messages are sent when
+                        ' both are enabled.
+                        If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Duplication_Email") = True Then
+                            Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
+                            Dim sss As New ActivityLogger
+                            sss.SendingHTMLMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailName")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
+                        End If
 
-                clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
-
-                If TotalFound = 0 Then
-                    clsIEDocument.SetTextEx(_No_Duplicates_Found & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result, 2, -1)
-                Else
-                    gPopup.ShowPopup(TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound) & _Duplicates_Among & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result, gPopup.PopupImages, 8000)
-                    clsIEDocument.SetTextEx(TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound) & _Duplicates_Among & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result, 2, -1)
-                    ReportMsg = ReportMsg & vbNewLine & br & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound) & _Duplicates_Among & TotalCnt.ToString & _Titles_Checked & GetPluralSuffix(TotalCnt) & _End_Of_Result
-                End If
-
-                If TotalFound > 0 Then
-                    ' The two mail settings are checked separately, so both messages are sent when
-                    ' both are enabled.
-                    If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Duplication_Email") = True Then
-                        Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
-                        Dim sss As New ActivityLogger
-                        sss.SendingHTMLMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailName")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
-                    End If
-
-                    If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Dup_Email") = True Then
-                        Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
-                        SendMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), Subject, ReportMsg)
+                        If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Dup_Email") = True Then
+                            Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
+                            SendMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), Subject, ReportMsg)
+                        End If
                     End If
                 End If
-            End If
-        Next
-        _AlreadyRunning = False
+            Next
+        Finally
+            _AlreadyRunning = False
+        End Try
     End Sub
 End Module

@@ -2,7 +2,8 @@
 """Stand-in for the internet the program reaches: one local HTTP server, used as the program's
 proxy (Options, Proxy: address 127.0.0.1, the port given here). It answers for three hosts:
 
-- the sample site (www.sample.test, new.sample.test, notitle.sample.test): the pages in SITE;
+- the sample sites (www.sample.test, www.other.test, new.sample.test, notitle.sample.test): the
+  pages in SITE;
 - the search engine (www.google.com/search?q=site:URL&start=N): ten results a page, computed from
   the indexed SITE pages under URL, in the entry format the title scan parses, with the
   next-page link while more remain;
@@ -29,6 +30,7 @@ SITE = {
     "http://www.sample.test/gadgets/e.html": ("Gadgets & Gizmos", True),
     "http://www.sample.test/news.html": ("Contact Us", True),
     "http://www.sample.test/widgets/blue-small.html": ("blue widget", True),
+    "http://www.other.test/": ("Contact Us", True),
     "http://new.sample.test/": ("New Shop", False),
     "http://notitle.sample.test/": (None, True),
 }

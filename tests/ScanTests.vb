@@ -16,10 +16,12 @@ Public Class ScanTests
         Return text.ToString
     End Function
 
-    Private Sub ScanSite(ByVal url As String)
+    Private Sub ScanSite(ByVal ParamArray urls() As String)
         TestHost.StartProgram()
         TestHost.UseInternet()
-        AppData.e_Read.Tables("Websites").Rows.Add(url)
+        For Each url As String In urls
+            AppData.e_Read.Tables("Websites").Rows.Add(url)
+        Next
         DuplicateScanner.Scan()
     End Sub
 
@@ -41,6 +43,7 @@ Public Class ScanTests
             "http://www.sample.test/widgets/blue.html | Blue Widget"}, ResultRows())
         Assert.Contains("4" & _Duplicate_Title & GetPluralSuffix(4) & _Duplicates_Among & "14" & _Titles_Checked & GetPluralSuffix(14) & _End_Of_Result, LogLines())
         Assert.Contains("""http://www.sample.test/news.html"", Contact Us", LogLines())
+        Assert.DoesNotContain("""http://www.sample.test/widgets/blue.html"", blue widget", LogLines())
         Assert.True(gGlobalFoundDuplicated)
     End Sub
 
@@ -65,6 +68,28 @@ Public Class ScanTests
         Dim line As String = LogLines().Split(vbLf).Single(Function(l) l.StartsWith(_Page_Source_Saved_In)).Trim
         Assert.EndsWith(line.Substring(_Page_Source_Saved_In.Length), saved)
         Assert.Contains(_Duplicate_Title_in, gPopup.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TwoWebsitesSharingATitleAreCheckedApart()
+        ScanSite("http://www.sample.test/", "http://www.other.test/")
+
+        Assert.Equal(11, ResultRows().Count)
+        Assert.Contains(_No_Duplicates_Found & "1" & _Titles_Checked & GetPluralSuffix(1) & _End_Of_Result, LogLines())
+    End Sub
+
+    <Fact>
+    Public Sub AFailedScanDoesNotBlockTheNext()
+        TestHost.StartProgram()
+        TestHost.UseInternet()
+        AppData.e_Read.Tables("Websites").Rows.Add("http://www.sample.test/")
+        ' A report switch left empty in the data file is no True or False.
+        Options()("Enable_Dup_Email") = String.Empty
+        Assert.Throws(Of InvalidCastException)(AddressOf DuplicateScanner.Scan)
+
+        Options()("Enable_Dup_Email") = "False"
+        DuplicateScanner.Scan()
+        Assert.Equal(2, Split(LogLines(), _Duplicates_Among).Length - 1)
     End Sub
 
     <Fact>
