@@ -305,7 +305,10 @@ Public Class frmSettings
 
             strName = InputBox("What type of eBay account will it connect to?", "Modif&y", strName)
 
-            If strName <> String.Empty Then
+            ' As in Add, another account's name is refused, so that names stay unique.
+            If strName <> strOrig AndAlso AppData.Find_Database_Item("eBay", "Name", strName) > -1 Then
+                MsgBox("This name has already been used.", , "Modif&y")
+            ElseIf strName <> String.Empty Then
                 Dim GetInput As New cInputBox
                 ' The dialog is pre-filled with the decrypted current password, so confirming
                 ' without typing keeps it.

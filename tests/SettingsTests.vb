@@ -53,7 +53,14 @@ Public Class SettingsTests
         Dim row As Integer = AppData.Find_Database_Item("eBay", "Name", "renamed")
         Assert.Equal("three", AppState.Encryption.Decrypt(AppData.e_Read.Tables("eBay").Rows(row)("Pass")))
 
+        ' Another account's name is refused, as Add refuses it.
         settings.AccountsListControl.SelectedItem = "second"
+        Using answers As New DialogAnswers("renamed", "four")
+            settings.ModifyAccountButton.PerformClick()
+            Assert.Equal(2, answers.Seen.Count)
+        End Using
+        Assert.Equal(1, AppData.e_Read.Tables("eBay").Select("Name = 'renamed'").Length)
+
         settings.RemoveAccountButton.PerformClick()
         Assert.Equal(-1, AppData.Find_Database_Item("eBay", "Name", "second"))
         Assert.Equal(New Object() {"renamed"}, settings.AccountsListControl.Items.Cast(Of Object).ToArray)
