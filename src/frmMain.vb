@@ -168,7 +168,7 @@ Public Class frmMain
         i = lstLog.SelectedItems(0).Index
         loc = InStr(1, lstLog.Items(i).SubItems(1).Text, "[[[", CompareMethod.Binary)
         If loc > 0 Then
-            auction = Mid(lstLog.Items(i).SubItems(1).Text, loc + 1, 12)
+            auction = Mid(lstLog.Items(i).SubItems(1).Text, loc + 3, 12)
             If Val(auction) > 0 Then
                 SystemHelper.OpenFileOrFolder(gItemUrl & SystemHelper.GetFixedText(String.Empty) & gItemUrlPath & auction)
                 Exit Sub
