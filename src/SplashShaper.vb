@@ -1,17 +1,18 @@
 ''' <summary>
 ''' Shapes the splash form from its bitmap: the pixels of the form's TransparencyKey colour are
-''' cut out of the form's region. db takes the bitmap (or the region) to use; dc applies them.
+''' cut out of the form's region. SetSource takes the bitmap (or the region) to use; ApplyTo
+''' applies them.
 ''' </summary>
-Public Class e
+Public Class SplashShaper
 
     Private SourceImage As Bitmap
     Private SourceRegion As Region
 
-    Public Sub db(ByVal value As Image)
+    Public Sub SetSource(ByVal value As Image)
         SourceImage = CType(value, Bitmap)
     End Sub
 
-    Public Sub db(ByVal value As Region)
+    Public Sub SetSource(ByVal value As Region)
         SourceRegion = value
     End Sub
 
@@ -19,7 +20,7 @@ Public Class e
     ''' Sets the bitmap as the form's background and the form's region to the bitmap's shape (or
     ''' to the region given, when there is no bitmap).
     ''' </summary>
-    Public Sub dc(ByVal target As Form)
+    Public Sub ApplyTo(ByVal target As Form)
         If SourceImage Is Nothing Then
             If SourceRegion IsNot Nothing Then target.Region = SourceRegion
             Exit Sub

@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Public Class frmSplash
     Inherits System.Windows.Forms.Form
 
-    Private g_objGenerateSplashForm As New e()
+    Private g_objGenerateSplashForm As New SplashShaper()
 
     Public Sub New()
         MyBase.New()
@@ -22,8 +22,7 @@ Public Class frmSplash
     Private Sub frmSplash_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Cursor = Cursors.WaitCursor
 
-        Dim objBitmap As Bitmap = CType(Me.PicSplashScreen.Image, Bitmap)
-        g_objGenerateSplashForm.db(objBitmap)
+        g_objGenerateSplashForm.SetSource(Me.PicSplashScreen.Image)
         ApplySplashForm(g_objGenerateSplashForm, Me)
 
         ' IsTerminalServices always returns False, so only the fade-in branch runs as written.
@@ -76,9 +75,9 @@ Public Class frmSplash
         Return False
     End Function
 
-    Private Sub ApplySplashForm(ByVal objSplash As e, ByVal frmTarget As Form)
-        objSplash.dc(frmTarget)
-        objSplash.db(frmTarget.BackgroundImage)
-        objSplash.db(frmTarget.Region)
+    Private Sub ApplySplashForm(ByVal objSplash As SplashShaper, ByVal frmTarget As Form)
+        objSplash.ApplyTo(frmTarget)
+        objSplash.SetSource(frmTarget.BackgroundImage)
+        objSplash.SetSource(frmTarget.Region)
     End Sub
 End Class
