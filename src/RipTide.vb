@@ -1,11 +1,11 @@
 ''' <summary>
 ''' Reports progress as a current count and a total, plus a percent.
 ''' </summary>
-Public Delegate Sub ProgressHandler(ByVal source As p, ByVal current As Long, ByVal total As Long, ByVal percent As Integer)
+Public Delegate Sub ProgressHandler(ByVal source As ProgressSource, ByVal current As Long, ByVal total As Long, ByVal percent As Integer)
 
 ''' <summary>
 ''' A source of progress reports.
 ''' </summary>
-Public Class p
+Public Class ProgressSource
     Public Event Progress As ProgressHandler
 End Class
