@@ -10,7 +10,7 @@ Module AccountValidator
         Dim row As Integer = AppData.Find_Database_Item("eBay", "Name", name)
         If row = -1 Then Return False
 
-        Dim password As String = AppState.Encryption.Decrypt(AppData.e_Read.Tables("eBay").Rows(row).Item("Pass"))
+        Dim password As String = AppState.Encryption.Decrypt(AppData.dsSettings.Tables("eBay").Rows(row).Item("Pass"))
         PageFetcher.Initialize()
         Dim response As String = PageFetcher.RequestPage(gSignInUrl & "&userid=" & Uri.EscapeDataString(name) & "&pass=" & Uri.EscapeDataString(password), String.Empty)
 

@@ -4,7 +4,7 @@
 ''' </summary>
 Module AppData
 
-    Public e_Read As DataSet
+    Public dsSettings As DataSet
 
     ''' <summary>
     ''' Returns the index of the first row of the table whose column holds the value, or -1.
@@ -12,9 +12,9 @@ Module AppData
     ''' </summary>
     Public Function Find_Database_Item(ByVal table As String, ByVal column As String, ByVal value As String) As Integer
         Dim i As Integer
-        For i = 0 To e_Read.Tables(table).Rows.Count - 1
-            If e_Read.Tables(table).Rows(i).RowState <> DataRowState.Deleted Then
-                If CStr(e_Read.Tables(table).Rows(i).Item(column)) = value Then Return i
+        For i = 0 To dsSettings.Tables(table).Rows.Count - 1
+            If dsSettings.Tables(table).Rows(i).RowState <> DataRowState.Deleted Then
+                If CStr(dsSettings.Tables(table).Rows(i).Item(column)) = value Then Return i
             End If
         Next
         Return -1
@@ -24,8 +24,8 @@ Module AppData
     ''' Writes the data file, schema included.
     ''' </summary>
     Public Sub SaveStuff()
-        e_Read.AcceptChanges()
-        e_Read.WriteXml(AppDomain.CurrentDomain.BaseDirectory & pDBFileName, XmlWriteMode.WriteSchema)
+        dsSettings.AcceptChanges()
+        dsSettings.WriteXml(AppDomain.CurrentDomain.BaseDirectory & pDBFileName, XmlWriteMode.WriteSchema)
     End Sub
 
 End Module

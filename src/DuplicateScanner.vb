@@ -28,7 +28,7 @@ Module DuplicateScanner
 
             ' With no websites configured, the settings form is opened and Scan waits for it instead
             ' of scanning.
-            If AppData.e_Read.Tables(_Websites_Table).Rows.Count = 0 Then
+            If AppData.dsSettings.Tables(_Websites_Table).Rows.Count = 0 Then
                 MsgBox("No website entries were Found. Please add some website entries before running this checker.", MsgBoxStyle.OkOnly, "No Website Found")
 
                 If gInSplash = False Then
@@ -60,8 +60,8 @@ Module DuplicateScanner
 
             ' Items, ReportMsg and the counters are per website, so a title matches only pages of
             ' its own site, and each e-mail body holds that website's entries alone.
-            For index = 0 To AppData.e_Read.Tables(_Websites_Table).Rows.Count - 1
-                URL = CStr(AppData.e_Read.Tables(_Websites_Table).Rows(index).Item("Website_URL"))
+            For index = 0 To AppData.dsSettings.Tables(_Websites_Table).Rows.Count - 1
+                URL = CStr(AppData.dsSettings.Tables(_Websites_Table).Rows(index).Item("Website_URL"))
                 Page = 1
                 TotalFound = 0
                 TotalCnt = 0
@@ -250,15 +250,15 @@ parseSnippet:
                     If TotalFound > 0 Then
                         ' The two mail settings are checked separately, so both messages are sent when
                         ' both are enabled.
-                        If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Duplication_Email") = True Then
+                        If gGlobalFoundDuplicated AndAlso AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Enable_Duplication_Email") = True Then
                             Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
                             Dim sss As New ActivityLogger
-                            sss.SendingHTMLMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailName")), CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
+                            sss.SendingHTMLMail(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailAddress")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailName")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
                         End If
 
-                        If gGlobalFoundDuplicated AndAlso AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Enable_Dup_Email") = True Then
+                        If gGlobalFoundDuplicated AndAlso AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Enable_Dup_Email") = True Then
                             Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
-                            SendMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), Subject, ReportMsg)
+                            SendMail(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailAddress")), Subject, ReportMsg)
                         End If
                     End If
                 End If

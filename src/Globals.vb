@@ -83,8 +83,8 @@ Module Globals
 
 #Region "Data file"
     ''' <summary>
-    ''' Loads the data file beside the program into AppData.e_Read, creating it with the defaults
-    ''' when it is absent. A damaged file throws.
+    ''' Loads the data file beside the program into AppData.dsSettings, creating it with the
+    ''' defaults when it is absent. A damaged file throws.
     ''' </summary>
     Public Sub GetDBStuff()
         Dim path As String = AppDomain.CurrentDomain.BaseDirectory & pDBFileName
@@ -94,7 +94,7 @@ Module Globals
             ds.ReadXml(path, XmlReadMode.ReadSchema)
         End If
         AddDefaults(ds)
-        AppData.e_Read = ds
+        AppData.dsSettings = ds
         AppData.SaveStuff()
     End Sub
 
@@ -139,7 +139,7 @@ Module Globals
     End Sub
 
     Public Sub CloseDB()
-        If AppData.e_Read IsNot Nothing Then AppData.SaveStuff()
+        If AppData.dsSettings IsNot Nothing Then AppData.SaveStuff()
     End Sub
 
     ''' <summary>
@@ -157,7 +157,7 @@ Module Globals
     Public Sub BuildLogTable()
         gMainForm.lstLog.BeginUpdate()
         gMainForm.lstLog.Items.Clear()
-        For Each row As DataRow In AppData.e_Read.Tables(DB.tLog).Rows
+        For Each row As DataRow In AppData.dsSettings.Tables(DB.tLog).Rows
             clsIEDocument.ShowRow(row, -1)
         Next
         gMainForm.lstLog.EndUpdate()
@@ -165,7 +165,7 @@ Module Globals
 
     Public Sub ClearEBayLog()
         gMainForm.lstLog.Items.Clear()
-        AppData.e_Read.Tables(DB.tLog).Rows.Clear()
+        AppData.dsSettings.Tables(DB.tLog).Rows.Clear()
         AppData.SaveStuff()
     End Sub
 

@@ -11,10 +11,10 @@ Module MailSender
                 ' With a relay host set, the sender is built from the relay host, _At, the
                 ' notification address and _Terminate_String. Otherwise it is the notification address
                 ' alone.
-                If Not (AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Relay_Host_Addr") = String.Empty) Then
-                    From = CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("Relay_Host_Addr") & _At & AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress") & _Terminate_String)
+                If Not (AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Relay_Host_Addr") = String.Empty) Then
+                    From = CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Relay_Host_Addr") & _At & AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailAddress") & _Terminate_String)
                 Else
-                    From = CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress"))
+                    From = CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailAddress"))
                 End If
 
                 mail.From = New MailAddress(From)
@@ -26,18 +26,18 @@ Module MailSender
 
                 Using SmtpServer As New SmtpClient()
 
-                    SmtpServer.Host = CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailServer"))
-                    SmtpServer.Port = CInt(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailPort"))
+                    SmtpServer.Host = CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailServer"))
+                    SmtpServer.Port = CInt(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailPort"))
 
                     ' Credentials are set only when a user name is configured. Otherwise the client keeps
                     ' its defaults.
-                    If Not (AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailUsername") = String.Empty) Then
-                        Dim SMTPUserInfo As New System.Net.NetworkCredential(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailUsername")), AppState.Encryption.Decrypt(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailPassword"))))
+                    If Not (AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailUsername") = String.Empty) Then
+                        Dim SMTPUserInfo As New System.Net.NetworkCredential(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailUsername")), AppState.Encryption.Decrypt(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailPassword"))))
                         SmtpServer.UseDefaultCredentials = False
                         SmtpServer.Credentials = SMTPUserInfo
                     End If
 
-                    If AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailUseEncrypt") = True Then
+                    If AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailUseEncrypt") = True Then
                         SmtpServer.EnableSsl = True
                     End If
 

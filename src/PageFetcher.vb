@@ -52,7 +52,7 @@ Module PageFetcher
 
     Private Function Fetch(ByVal address As String) As String
         Dim request As HttpWebRequest = CType(WebRequest.Create(address), HttpWebRequest)
-        Dim options As DataRow = AppData.e_Read.Tables(DB.tFormInfo).Rows(0)
+        Dim options As DataRow = AppData.dsSettings.Tables(DB.tFormInfo).Rows(0)
 
         request.CookieContainer = Cookies
         request.Timeout = 30000

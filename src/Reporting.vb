@@ -18,7 +18,7 @@ Namespace Reporting
         ''' Throws when the mail is not sent.
         ''' </summary>
         Public Sub Send(ByVal report As ReportData)
-            Dim result As String = MailSender.SendMail(CStr(AppData.e_Read.Tables(_Settings_Table).Rows(0).Item("MailAddress")), report.Subject, report.Summary & vbNewLine & vbNewLine & report.Body)
+            Dim result As String = MailSender.SendMail(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailAddress")), report.Subject, report.Summary & vbNewLine & vbNewLine & report.Body)
             If result <> String.Empty Then Throw New InvalidOperationException(result)
         End Sub
 

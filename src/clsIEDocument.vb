@@ -9,10 +9,10 @@ Public NotInheritable Class clsIEDocument
     ''' lines go once the log holds LogMax lines.
     ''' </summary>
     Public Shared Function SetTextEx(ByVal text As String, ByVal kind As Integer, ByVal row As Integer) As Integer
-        Dim table As DataTable = AppData.e_Read.Tables(DB.tLog)
+        Dim table As DataTable = AppData.dsSettings.Tables(DB.tLog)
 
         If row < 0 Or row >= table.Rows.Count Then
-            Dim logMax As Integer = Val(AppData.e_Read.Tables(DB.tFormInfo).Rows(0).Item("LogMax"))
+            Dim logMax As Integer = Val(AppData.dsSettings.Tables(DB.tFormInfo).Rows(0).Item("LogMax"))
             Do While table.Rows.Count > 0 And table.Rows.Count >= logMax
                 table.Rows.RemoveAt(0)
                 gMainForm.lstLog.Items.RemoveAt(0)

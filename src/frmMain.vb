@@ -95,11 +95,11 @@ Public Class frmMain
             System.IO.Directory.CreateDirectory(System.AppDomain.CurrentDomain.BaseDirectory & "Backups")
         End If
         Globals.SaveActivePrices()
-        If AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then ofrmSplash.Show()
-        If AppData.e_Read.Tables(DB.tLog).Rows.Count > 0 Then
+        If AppData.dsSettings.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then ofrmSplash.Show()
+        If AppData.dsSettings.Tables(DB.tLog).Rows.Count > 0 Then
             Dim i As Integer
-            For i = 0 To AppData.e_Read.Tables(DB.tLog).Rows.Count - 1
-                AppData.e_Read.Tables(DB.tLog).Rows(i)("Temp") = String.Empty
+            For i = 0 To AppData.dsSettings.Tables(DB.tLog).Rows.Count - 1
+                AppData.dsSettings.Tables(DB.tLog).Rows(i)("Temp") = String.Empty
             Next
         End If
         '### Cleanup Session items in LogTbale if necessary
@@ -130,7 +130,7 @@ Public Class frmMain
         End If
 
         '### Wait for either splash to finish or update to finish (if bInitWithUpdate true)
-        If AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then
+        If AppData.dsSettings.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then
 
             ofrmSplash = Nothing
         End If
@@ -229,7 +229,7 @@ Public Class frmMain
             Me.TopMost = False
         End If
 
-        If AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cUseAutoChecking) = True Then
+        If AppData.dsSettings.Tables(DB.tFormInfo).Rows(0)(DB.cUseAutoChecking) = True Then
             SystemHelper.CheckLicenseExpiry()
             tmrUpdateCheck.Enabled = True
         End If
@@ -382,7 +382,7 @@ Public Class frmMain
         Dim iHours As Integer
         If bUpdateOnLoad = True Then
             iStartupDelay = iStartupDelay + 1
-            Dim sFreq As String = AppData.e_Read.Tables(DB.tFormInfo).Rows(0)(DB.cAutoCheckFrequency).ToString
+            Dim sFreq As String = AppData.dsSettings.Tables(DB.tFormInfo).Rows(0)(DB.cAutoCheckFrequency).ToString
             Select Case sFreq
                 Case TCF.OneM
                     iHours = 1

@@ -1,8 +1,8 @@
 Imports Microsoft.Win32
 
 ''' <summary>
-''' This dialog edits AppData.e_Read in place. Account changes apply at once, while other tabs are
-''' copied in by xSaveSettings on OK, Apply or a send test.
+''' This dialog edits AppData.dsSettings in place. Account changes apply at once, while other tabs
+''' are copied in by xSaveSettings on OK, Apply or a send test.
 ''' </summary>
 Public Class frmSettings
 
@@ -37,7 +37,8 @@ Public Class frmSettings
     ''' </summary>
     Private blnStartWithWindows As Boolean = False
     ''' <summary>
-    ''' This holds a copy of AppData.e_Read taken at load and after each Apply; Cancel restores it.
+    ''' This holds a copy of AppData.dsSettings taken at load and after each Apply; Cancel
+    ''' restores it.
     ''' </summary>
     Private ldOldData As DataSet
     Private Sub frmSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -74,7 +75,7 @@ Public Class frmSettings
         Descriptions(StartingTab)
 
         ' Set old data copy (used for canceling)
-        ldOldData = AppData.e_Read.Copy
+        ldOldData = AppData.dsSettings.Copy
     End Sub
 
     Private Sub treeOptions_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles OptionsTree.AfterSelect
@@ -182,9 +183,9 @@ Public Class frmSettings
         AccountsListControl.Items.Clear()
 
         Dim i As Integer
-        If AppData.e_Read.Tables("eBay").Rows.Count > 0 Then
-            For i = 0 To AppData.e_Read.Tables("eBay").Rows.Count - 1
-                AccountsListControl.Items.Add(AppData.e_Read.Tables("eBay").Rows(i).Item("Name"))
+        If AppData.dsSettings.Tables("eBay").Rows.Count > 0 Then
+            For i = 0 To AppData.dsSettings.Tables("eBay").Rows.Count - 1
+                AccountsListControl.Items.Add(AppData.dsSettings.Tables("eBay").Rows(i).Item("Name"))
             Next i
 
             AccountsListControl.SelectedIndex = 0
@@ -225,10 +226,10 @@ Public Class frmSettings
                 ' An empty password aborts the add. The password is kept only in encrypted form.
                 If ps <> String.Empty Then
                     Dim i As Integer
-                    Dim nDataRow As DataRow = AppData.e_Read.Tables("eBay").NewRow
+                    Dim nDataRow As DataRow = AppData.dsSettings.Tables("eBay").NewRow
                     nDataRow.Item("Name") = retval
                     nDataRow.Item("Pass") = AppState.Encryption.Encrypt(ps)
-                    AppData.e_Read.Tables("eBay").Rows.Add(nDataRow)
+                    AppData.dsSettings.Tables("eBay").Rows.Add(nDataRow)
 
                     ' The new item is appended to the list, then located by name to select it.
                     AccountsListControl.Items.Add(retval)
@@ -250,7 +251,7 @@ Public Class frmSettings
         ' This replaces the whole DataSet with the snapshot from load or the last Apply and writes
         ' it out, so account adds, edits and removals are undone too. The start-with-Windows value
         ' is only written by xSaveSettings, so after an Apply it stays as applied.
-        AppData.e_Read = ldOldData
+        AppData.dsSettings = ldOldData
         AppData.SaveStuff()
         Me.Close()
     End Sub
@@ -271,10 +272,10 @@ Public Class frmSettings
         ' at 0 when the first item was removed.
         Dim i As Integer = AccountsListControl.SelectedIndex
         Dim nDataRow As Integer = AppData.Find_Database_Item("eBay", "Name", AccountsListControl.SelectedItem)
-        AppData.e_Read.Tables("eBay").Rows(nDataRow).Delete()
+        AppData.dsSettings.Tables("eBay").Rows(nDataRow).Delete()
         AccountsListControl.Items.RemoveAt(AccountsListControl.SelectedIndex)
 
-        If AppData.e_Read.Tables("eBay").Rows.Count > 0 Then
+        If AppData.dsSettings.Tables("eBay").Rows.Count > 0 Then
             If i = 0 Then
                 AccountsListControl.SelectedIndex = 0
             Else
@@ -299,8 +300,8 @@ Public Class frmSettings
         Dim strPass As String
 
         If nDataRow <> -1 Then
-            strName = AppData.e_Read.Tables("eBay").Rows(nDataRow).Item("Name")
-            strPass = AppData.e_Read.Tables("eBay").Rows(nDataRow).Item("Pass")
+            strName = AppData.dsSettings.Tables("eBay").Rows(nDataRow).Item("Name")
+            strPass = AppData.dsSettings.Tables("eBay").Rows(nDataRow).Item("Pass")
             strPass = AppState.Encryption.Decrypt(strPass)
 
             strName = InputBox("What type of eBay account will it connect to?", "Modif&y", strName)
@@ -322,14 +323,14 @@ Public Class frmSettings
 
                     ' The row is replaced rather than edited, so the account moves to the end of
                     ' both the table and the list.
-                    AppData.e_Read.Tables("eBay").Rows(nDataRow).Delete()
+                    AppData.dsSettings.Tables("eBay").Rows(nDataRow).Delete()
                     AccountsListControl.Items.RemoveAt(AccountsListControl.SelectedIndex)
 
                     Dim i As Integer
-                    Dim nnDataRow As DataRow = AppData.e_Read.Tables("eBay").NewRow
+                    Dim nnDataRow As DataRow = AppData.dsSettings.Tables("eBay").NewRow
                     nnDataRow.Item("Name") = strName
                     nnDataRow.Item("Pass") = AppState.Encryption.Encrypt(strPass)
-                    AppData.e_Read.Tables("eBay").Rows.Add(nnDataRow)
+                    AppData.dsSettings.Tables("eBay").Rows.Add(nnDataRow)
 
                     AccountsListControl.Items.Add(strName)
 
@@ -345,8 +346,8 @@ Public Class frmSettings
     Public Sub ShowWebsites()
         MonitoringList.Items.Clear()
         Dim i As Integer
-        For i = 0 To AppData.e_Read.Tables(_Websites_Table).Rows.Count - 1
-            MonitoringList.Items.Add(AppData.e_Read.Tables(_Websites_Table).Rows(i).Item("Website_URL"))
+        For i = 0 To AppData.dsSettings.Tables(_Websites_Table).Rows.Count - 1
+            MonitoringList.Items.Add(AppData.dsSettings.Tables(_Websites_Table).Rows(i).Item("Website_URL"))
         Next i
         RemoveWebsiteButton.Enabled = MonitoringList.Items.Count > 0
         If MonitoringList.Items.Count > 0 Then MonitoringList.SelectedIndex = 0
@@ -361,7 +362,7 @@ Public Class frmSettings
             If AppData.Find_Database_Item(_Websites_Table, "Website_URL", retval) > -1 Then
                 MsgBox("This website has already been added.", , "A&dd")
             Else
-                AppData.e_Read.Tables(_Websites_Table).Rows.Add(retval)
+                AppData.dsSettings.Tables(_Websites_Table).Rows.Add(retval)
                 ShowWebsites()
                 MonitoringList.SelectedIndex = MonitoringList.Items.Count - 1
             End If
@@ -375,7 +376,7 @@ Public Class frmSettings
         End If
 
         Dim i As Integer = MonitoringList.SelectedIndex
-        AppData.e_Read.Tables(_Websites_Table).Rows.RemoveAt(AppData.Find_Database_Item(_Websites_Table, "Website_URL", MonitoringList.SelectedItem))
+        AppData.dsSettings.Tables(_Websites_Table).Rows.RemoveAt(AppData.Find_Database_Item(_Websites_Table, "Website_URL", MonitoringList.SelectedItem))
         ShowWebsites()
         If MonitoringList.Items.Count > 0 Then MonitoringList.SelectedIndex = Math.Max(0, i - 1)
     End Sub
@@ -459,10 +460,10 @@ Public Class frmSettings
     ' Loads the settings
     Private Sub xLoadSettings()
         ' Load Options (General)
-        GeneralOptionsList.SetItemChecked(0, AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516728)))
+        GeneralOptionsList.SetItemChecked(0, AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516728)))
         ' Indexes follow the order in xLoadLists. Items 0 and 2 map to Options columns, and item 1
         ' is the start-with-Windows registry value.
-        GeneralOptionsList.SetItemChecked(2, AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516719)))
+        GeneralOptionsList.SetItemChecked(2, AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516719)))
 
         Dim i As Integer
         Dim strPassword As String
@@ -483,52 +484,52 @@ Public Class frmSettings
         End Try
 
         ' Load Options (Log)
-        LogLinesText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("LogMax")
+        LogLinesText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("LogMax")
 
         ' Load Options (Interval)
         For i = 0 To IntervalsCombo.Items.Count - 1
             ' The saved UpdateInterval is compared with item text, so the strings added in
             ' xLoadLists are the stored values. With no Exit For, the last match wins, and no
             ' match falls back to item 0.
-            If IntervalsCombo.Items(i) = AppData.e_Read.Tables("Options").Rows(0).Item("UpdateInterval") Then IntervalsCombo.SelectedIndex = i
+            If IntervalsCombo.Items(i) = AppData.dsSettings.Tables("Options").Rows(0).Item("UpdateInterval") Then IntervalsCombo.SelectedIndex = i
         Next i
         If IntervalsCombo.SelectedIndex = -1 Then IntervalsCombo.SelectedIndex = 0
 
         ' Load Options (Notifications)
-        NotificationsList.SetItemChecked(0, AppData.e_Read.Tables("Options").Rows(0).Item("NotificationUpdates"))
-        NotificationsList.SetItemChecked(1, AppData.e_Read.Tables("Options").Rows(0).Item("NotificationDeletes"))
-        NotificationsList.SetItemChecked(2, AppData.e_Read.Tables("Options").Rows(0).Item("NotificationBackups"))
-        NotificationsList.SetItemChecked(3, AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516306)))
+        NotificationsList.SetItemChecked(0, AppData.dsSettings.Tables("Options").Rows(0).Item("NotificationUpdates"))
+        NotificationsList.SetItemChecked(1, AppData.dsSettings.Tables("Options").Rows(0).Item("NotificationDeletes"))
+        NotificationsList.SetItemChecked(2, AppData.dsSettings.Tables("Options").Rows(0).Item("NotificationBackups"))
+        NotificationsList.SetItemChecked(3, AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516306)))
 
         ' Load Proxy Settings
-        UseProxyCheck.Checked = AppData.e_Read.Tables("Options").Rows(0).Item("eBayUseWPs")
-        ProxyAddressText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("ProxyAddress")
-        ProxyPortText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("ProxyPort")
+        UseProxyCheck.Checked = AppData.dsSettings.Tables("Options").Rows(0).Item("eBayUseWPs")
+        ProxyAddressText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("ProxyAddress")
+        ProxyPortText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("ProxyPort")
 
         ' Load EMail Settings
-        EmailNameText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("MailName")
-        EmailAddressText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("MailAddress")
-        EmailServerText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("MailServer")
-        EmailUsernameText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("MailUsername")
-        EmailServerPortText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("MailPort")
-        strPassword = AppData.e_Read.Tables("Options").Rows(0).Item("MailPassword")
+        EmailNameText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("MailName")
+        EmailAddressText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("MailAddress")
+        EmailServerText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("MailServer")
+        EmailUsernameText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("MailUsername")
+        EmailServerPortText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("MailPort")
+        strPassword = AppData.dsSettings.Tables("Options").Rows(0).Item("MailPassword")
         EmailPasswordText.Text = AppState.Encryption.Decrypt(strPassword)
-        UseOldEmailMethodCheck.Checked = AppData.e_Read.Tables("Options").Rows(0).Item("MailUsesLegacy")
-        MailEnableSslCheck.Checked = AppData.e_Read.Tables("Options").Rows(0).Item("MailUseEncrypt")
+        UseOldEmailMethodCheck.Checked = AppData.dsSettings.Tables("Options").Rows(0).Item("MailUsesLegacy")
+        MailEnableSslCheck.Checked = AppData.dsSettings.Tables("Options").Rows(0).Item("MailUseEncrypt")
 
         ' Load cellular provider settings
         For i = 0 To CellularProviderCombo.Items.Count - 1
             ' Setting SelectedIndex fires cboCellularProvider_SelectedIndexChanged, which
             ' overwrites CellularEmailText with the provider's address. The stored address must
             ' therefore be loaded after this loop.
-            If CellularProviderCombo.Items(i) = AppData.e_Read.Tables("Options").Rows(0).Item("TextProvider") Then CellularProviderCombo.SelectedIndex = i
+            If CellularProviderCombo.Items(i) = AppData.dsSettings.Tables("Options").Rows(0).Item("TextProvider") Then CellularProviderCombo.SelectedIndex = i
         Next i
         If CellularProviderCombo.SelectedIndex = -1 Then CellularProviderCombo.SelectedIndex = 0
 
-        CellularNumberText.Text = AppData.e_Read.Tables("Options").Rows(0).Item("TextNumber")
+        CellularNumberText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item("TextNumber")
         ' This must follow the provider selection above; if it ran earlier, the handler would
         ' replace the saved value.
-        CellularEmailText.Text = AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516162))
+        CellularEmailText.Text = AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516162))
         ' This is called directly as well, since the provider handler runs only when SelectedIndex
         ' actually changes.
         SetCheckStatus()
@@ -538,8 +539,8 @@ Public Class frmSettings
 
     ' Saves the settings
     Private Sub xSaveSettings()
-        AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516728)) = GeneralOptionsList.GetItemChecked(0)
-        AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516719)) = GeneralOptionsList.GetItemChecked(2)
+        AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516728)) = GeneralOptionsList.GetItemChecked(0)
+        AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516719)) = GeneralOptionsList.GetItemChecked(2)
 
         ' The registry is touched only when the box differs from the state last read or written.
         ' On success the cached flag follows, so a second Apply does nothing here. On failure the
@@ -562,7 +563,7 @@ Public Class frmSettings
         End If
 
         ' This stores the item text, the same form the load loop matches against.
-        AppData.e_Read.Tables("Options").Rows(0).Item("UpdateInterval") = IntervalsCombo.SelectedItem
+        AppData.dsSettings.Tables("Options").Rows(0).Item("UpdateInterval") = IntervalsCombo.SelectedItem
 
         ' Val reads only a leading number, so "abc" or "" gives 0 and is replaced by the
         ' lower-bound string, while "40000" is replaced by the upper-bound string. Values from 100
@@ -573,36 +574,36 @@ Public Class frmSettings
         If Val(LogLinesText.Text) > 30000 Then
             LogLinesText.Text = StringTable.GetString(-1273520744)
         End If
-        AppData.e_Read.Tables("Options").Rows(0).Item("LogMax") = LogLinesText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("LogMax") = LogLinesText.Text
 
-        AppData.e_Read.Tables("Options").Rows(0).Item("NotificationUpdates") = NotificationsList.GetItemChecked(0)
-        AppData.e_Read.Tables("Options").Rows(0).Item("NotificationDeletes") = NotificationsList.GetItemChecked(1)
-        AppData.e_Read.Tables("Options").Rows(0).Item("NotificationBackups") = NotificationsList.GetItemChecked(2)
-        AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516306)) = NotificationsList.GetItemChecked(3)
+        AppData.dsSettings.Tables("Options").Rows(0).Item("NotificationUpdates") = NotificationsList.GetItemChecked(0)
+        AppData.dsSettings.Tables("Options").Rows(0).Item("NotificationDeletes") = NotificationsList.GetItemChecked(1)
+        AppData.dsSettings.Tables("Options").Rows(0).Item("NotificationBackups") = NotificationsList.GetItemChecked(2)
+        AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516306)) = NotificationsList.GetItemChecked(3)
 
-        AppData.e_Read.Tables("Options").Rows(0).Item("eBayUseWPs") = UseProxyCheck.Checked.ToString
-        AppData.e_Read.Tables("Options").Rows(0).Item("ProxyAddress") = ProxyAddressText.Text
-        AppData.e_Read.Tables("Options").Rows(0).Item("ProxyPort") = ProxyPortText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("eBayUseWPs") = UseProxyCheck.Checked.ToString
+        AppData.dsSettings.Tables("Options").Rows(0).Item("ProxyAddress") = ProxyAddressText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("ProxyPort") = ProxyPortText.Text
 
-        AppData.e_Read.Tables("Options").Rows(0).Item("MailAddress") = EmailAddressText.Text
-        AppData.e_Read.Tables("Options").Rows(0).Item("MailName") = EmailNameText.Text
-        AppData.e_Read.Tables("Options").Rows(0).Item("MailServer") = EmailServerText.Text
-        AppData.e_Read.Tables("Options").Rows(0).Item("MailPort") = EmailServerPortText.Text
-        AppData.e_Read.Tables("Options").Rows(0).Item("MailUsername") = EmailUsernameText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("MailAddress") = EmailAddressText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("MailName") = EmailNameText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("MailServer") = EmailServerText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("MailPort") = EmailServerPortText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("MailUsername") = EmailUsernameText.Text
         ' An empty password is stored as an empty string rather than encrypted.
         If EmailPasswordText.Text <> String.Empty Then
-            AppData.e_Read.Tables("Options").Rows(0).Item("MailPassword") = AppState.Encryption.Encrypt(EmailPasswordText.Text)
+            AppData.dsSettings.Tables("Options").Rows(0).Item("MailPassword") = AppState.Encryption.Encrypt(EmailPasswordText.Text)
         Else
-            AppData.e_Read.Tables("Options").Rows(0).Item("MailPassword") = String.Empty
+            AppData.dsSettings.Tables("Options").Rows(0).Item("MailPassword") = String.Empty
         End If
-        AppData.e_Read.Tables("Options").Rows(0).Item("MailUsesLegacy") = UseOldEmailMethodCheck.Checked.ToString
-        AppData.e_Read.Tables("Options").Rows(0).Item("MailUseEncrypt") = MailEnableSslCheck.Checked.ToString
+        AppData.dsSettings.Tables("Options").Rows(0).Item("MailUsesLegacy") = UseOldEmailMethodCheck.Checked.ToString
+        AppData.dsSettings.Tables("Options").Rows(0).Item("MailUseEncrypt") = MailEnableSslCheck.Checked.ToString
 
         ' The provider is saved by its text, and loading matches this text against the combo
         ' items.
-        AppData.e_Read.Tables("Options").Rows(0).Item("TextProvider") = CellularProviderCombo.Text
-        AppData.e_Read.Tables("Options").Rows(0).Item("TextNumber") = CellularNumberText.Text
-        AppData.e_Read.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516162)) = CellularEmailText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("TextProvider") = CellularProviderCombo.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item("TextNumber") = CellularNumberText.Text
+        AppData.dsSettings.Tables("Options").Rows(0).Item(StringTable.GetString(-1273516162)) = CellularEmailText.Text
 
         AppData.SaveStuff()
     End Sub
@@ -655,7 +656,7 @@ Public Class frmSettings
     Private Sub ApplyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
         xSaveSettings()
         ' Refreshing the snapshot makes a later Cancel revert only to this point.
-        ldOldData = AppData.e_Read.Copy
+        ldOldData = AppData.dsSettings.Copy
     End Sub
 
     Private Sub TestAccountButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TestAccountButton.Click

@@ -7,9 +7,9 @@ Public Class DataFileTests
         Assert.True(File.Exists(TestHost.DataFile))
         Assert.Equal("1000", Options()("LogMax"))
         Assert.Equal(TCF.OneM, Options()(DB.cAutoCheckFrequency))
-        Assert.Equal(0, AppData.e_Read.Tables("Websites").Rows.Count)
+        Assert.Equal(0, AppData.dsSettings.Tables("Websites").Rows.Count)
 
-        AppData.e_Read.Tables("Websites").Rows.Add("http://www.sample.test/")
+        AppData.dsSettings.Tables("Websites").Rows.Add("http://www.sample.test/")
         Options()("LogMax") = "200"
         AppData.SaveStuff()
         GetDBStuff()

@@ -48,7 +48,7 @@ Public Class MainWindowTests
         Handle("ClearLogToolStripMenuItem_Click")
         Assert.Equal(0, gMainForm.lstLog.Items.Count)
         GetDBStuff()
-        Assert.Equal(0, AppData.e_Read.Tables("Log").Rows.Count)
+        Assert.Equal(0, AppData.dsSettings.Tables("Log").Rows.Count)
     End Sub
 
     <Fact>

@@ -10,7 +10,7 @@ Public Class ScanTests
 
     Private Function LogLines() As String
         Dim text As New System.Text.StringBuilder
-        For Each row As DataRow In AppData.e_Read.Tables("Log").Rows
+        For Each row As DataRow In AppData.dsSettings.Tables("Log").Rows
             text.AppendLine(CStr(row("Entry")))
         Next
         Return text.ToString
@@ -20,7 +20,7 @@ Public Class ScanTests
         TestHost.StartProgram()
         TestHost.UseInternet()
         For Each url As String In urls
-            AppData.e_Read.Tables("Websites").Rows.Add(url)
+            AppData.dsSettings.Tables("Websites").Rows.Add(url)
         Next
         DuplicateScanner.Scan()
     End Sub
@@ -82,7 +82,7 @@ Public Class ScanTests
     Public Sub AFailedScanDoesNotBlockTheNext()
         TestHost.StartProgram()
         TestHost.UseInternet()
-        AppData.e_Read.Tables("Websites").Rows.Add("http://www.sample.test/")
+        AppData.dsSettings.Tables("Websites").Rows.Add("http://www.sample.test/")
         ' A report switch left empty in the data file is no True or False.
         Options()("Enable_Dup_Email") = String.Empty
         Assert.Throws(Of InvalidCastException)(AddressOf DuplicateScanner.Scan)
@@ -114,7 +114,7 @@ Public Class ScanTests
     Public Sub TheTimerChecksAtTheChosenInterval()
         TestHost.StartProgram()
         TestHost.UseInternet()
-        AppData.e_Read.Tables("Websites").Rows.Add("http://www.sample.test/")
+        AppData.dsSettings.Tables("Websites").Rows.Add("http://www.sample.test/")
         Options()(DB.cAutoCheckFrequency) = TCF.TwoM
         ' As the start leaves it: checks begin once the window has loaded.
         GetType(frmMain).GetField("bUpdateOnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(gMainForm, True)

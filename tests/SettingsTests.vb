@@ -31,7 +31,7 @@ Public Class SettingsTests
             Assert.Equal(2, answers.Seen.Count)
         End Using
 
-        Dim accounts As DataTable = AppData.e_Read.Tables("eBay")
+        Dim accounts As DataTable = AppData.dsSettings.Tables("eBay")
         Assert.Equal("testuser", accounts.Rows(0)("Name"))
         Assert.NotEqual("secret", accounts.Rows(0)("Pass"))
         Assert.Equal("secret", AppState.Encryption.Decrypt(accounts.Rows(0)("Pass")))
@@ -41,8 +41,8 @@ Public Class SettingsTests
     <Fact>
     Public Sub AnAccountIsModifiedAndRemoved()
         TestHost.StartProgram()
-        AppData.e_Read.Tables("eBay").Rows.Add("first", AppState.Encryption.Encrypt("one"))
-        AppData.e_Read.Tables("eBay").Rows.Add("second", AppState.Encryption.Encrypt("two"))
+        AppData.dsSettings.Tables("eBay").Rows.Add("first", AppState.Encryption.Encrypt("one"))
+        AppData.dsSettings.Tables("eBay").Rows.Add("second", AppState.Encryption.Encrypt("two"))
         Dim settings As frmSettings = OpenSettings("eBay Accounts")
 
         Using answers As New DialogAnswers("renamed", "three")
@@ -51,7 +51,7 @@ Public Class SettingsTests
         End Using
         Assert.Equal(-1, AppData.Find_Database_Item("eBay", "Name", "first"))
         Dim row As Integer = AppData.Find_Database_Item("eBay", "Name", "renamed")
-        Assert.Equal("three", AppState.Encryption.Decrypt(AppData.e_Read.Tables("eBay").Rows(row)("Pass")))
+        Assert.Equal("three", AppState.Encryption.Decrypt(AppData.dsSettings.Tables("eBay").Rows(row)("Pass")))
 
         ' Another account's name is refused, as Add refuses it.
         settings.AccountsListControl.SelectedItem = "second"
@@ -59,7 +59,7 @@ Public Class SettingsTests
             settings.ModifyAccountButton.PerformClick()
             Assert.Equal(2, answers.Seen.Count)
         End Using
-        Assert.Equal(1, AppData.e_Read.Tables("eBay").Select("Name = 'renamed'").Length)
+        Assert.Equal(1, AppData.dsSettings.Tables("eBay").Select("Name = 'renamed'").Length)
 
         settings.RemoveAccountButton.PerformClick()
         Assert.Equal(-1, AppData.Find_Database_Item("eBay", "Name", "second"))
@@ -149,8 +149,8 @@ Public Class SettingsTests
     Public Sub SignInAndConnectionAnswerThroughTheProxy()
         TestHost.StartProgram()
         TestHost.UseInternet()
-        AppData.e_Read.Tables("eBay").Rows.Add("testuser", AppState.Encryption.Encrypt("secret"))
-        AppData.e_Read.Tables("eBay").Rows.Add("intruder", AppState.Encryption.Encrypt("guess"))
+        AppData.dsSettings.Tables("eBay").Rows.Add("testuser", AppState.Encryption.Encrypt("secret"))
+        AppData.dsSettings.Tables("eBay").Rows.Add("intruder", AppState.Encryption.Encrypt("guess"))
 
         Assert.True(AccountValidator.TestAccount("testuser", True))
         Assert.False(AccountValidator.TestAccount("intruder", True))

@@ -32,7 +32,7 @@ Public Module TestHost
     End Sub
 
     Public Function Options() As DataRow
-        Return AppData.e_Read.Tables("Options").Rows(0)
+        Return AppData.dsSettings.Tables("Options").Rows(0)
     End Function
 
     Public Function RepoFolder() As String
