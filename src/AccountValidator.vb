@@ -16,7 +16,7 @@ Module AccountValidator
 
         If response = String.Empty And showErrors Then
             clsIEDocument.SetTextEx("The sign-in for """ & name & """ was refused or could not be reached.", 3, -1)
-            clsIEDocument.Clear()
+            clsIEDocument.Flush()
         End If
         Return response <> String.Empty
     End Function

@@ -36,7 +36,7 @@ Public Class ActivityLogger
         Dim result As String = MailSender.SendMail(number & _At & email, Application.ProductName, text)
         If result <> String.Empty Then
             clsIEDocument.SetTextEx("The text message to " & number & " (" & provider & ") was not sent: " & result, 3, -1)
-            clsIEDocument.Clear()
+            clsIEDocument.Flush()
         End If
         Return result
     End Function

@@ -69,7 +69,7 @@ Module DuplicateScanner
                 Items.Clear()
                 ReportMsg = String.Empty
 
-                clsIEDocument.Clear()
+                clsIEDocument.Flush()
                 LogIndex = clsIEDocument.SetTextEx(_Keywords_Needed_For_The_Task & " " & URL & " ...", 1, -1)
                 AccountValidator.BuildDuplicatedTitleList(URL, False)
 
@@ -101,7 +101,7 @@ Module DuplicateScanner
                                 If i < 3 Then Continue For
 
                                 wsID = WriteLogFile(_Page_Log_File, Tmp, True)
-                                clsIEDocument.Clear()
+                                clsIEDocument.Flush()
                                 clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
                                 clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
                                 clsIEDocument.SetTextEx(_Empty_String, 3, -1)
@@ -122,7 +122,7 @@ Module DuplicateScanner
 
                         ' Reached only when all four fetches had "<title>" but none had the marker.
                         wsID = WriteLogFile(_Page_Log_File, Tmp, True)
-                        clsIEDocument.Clear()
+                        clsIEDocument.Flush()
                         clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
                         clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
                         clsIEDocument.SetTextEx(_Empty_String, 3, -1)
@@ -168,7 +168,7 @@ parseSnippet:
                                 ' the page source.
                                 If tTitle = String.Empty Or aTxt = String.Empty Then
                                     wsID = WriteLogFile(_Page_Log_File, Tmp, True)
-                                    clsIEDocument.Clear()
+                                    clsIEDocument.Flush()
                                     clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
                                     clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
                                     clsIEDocument.SetTextEx(_Empty_String, 3, -1)
@@ -202,7 +202,7 @@ parseSnippet:
 
                                                 clsIEDocument.SetTextEx(_Site_URL & aTxt & _CSV_Separator & tTitle, 3, -1)
                                                 clsIEDocument.SetTextEx(_Site_URL & Item.Title & _CSV_Separator & Item.Link, 3, -1)
-                                                clsIEDocument.Clear()
+                                                clsIEDocument.Flush()
 
                                                 ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & aTxt & Comma & tTitle & vbNewLine
                                                 ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & Item.Title & Comma & Item.Link & vbNewLine

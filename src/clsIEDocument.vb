@@ -32,7 +32,7 @@ Public NotInheritable Class clsIEDocument
     ''' Ends a batch of lines: the log is stored and the list shows its last line. No line is
     ''' dropped.
     ''' </summary>
-    Public Shared Sub Clear()
+    Public Shared Sub Flush()
         AppData.SaveStuff()
         If gMainForm.lstLog.Items.Count > 0 Then gMainForm.lstLog.EnsureVisible(gMainForm.lstLog.Items.Count - 1)
     End Sub

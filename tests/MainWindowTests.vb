@@ -35,7 +35,7 @@ Public Class MainWindowTests
     Public Sub TheLogIsShownCopiedAndCleared()
         clsIEDocument.SetTextEx("first line", 1, -1)
         clsIEDocument.SetTextEx("second line", 3, -1)
-        clsIEDocument.Clear()
+        clsIEDocument.Flush()
 
         Handle("mnuLogShowInNotepad_Click")
         Dim shown As String = OpenedSoFar()

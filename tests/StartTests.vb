@@ -52,7 +52,7 @@ Public Class StartTests
     Public Sub ALaterStartFillsTheLogList()
         TestHost.StartProgram()
         clsIEDocument.SetTextEx("from the last run", 2, -1)
-        clsIEDocument.Clear()
+        clsIEDocument.Flush()
 
         Dim seen As List(Of String) = Start("[Evaluate]")
 
