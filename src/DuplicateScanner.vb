@@ -31,9 +31,9 @@ Module DuplicateScanner
             If AppData.dsSettings.Tables(_Websites_Table).Rows.Count = 0 Then
                 MsgBox("No website entries were Found. Please add some website entries before running this checker.", MsgBoxStyle.OkOnly, "No Website Found")
 
-                If gInSplash = False Then
+                If gIsSettingsPage = False Then
                     Dim frmSettings As New DupChecker.frmSettings
-                    gInSplash = True
+                    gIsSettingsPage = True
                     frmSettings.Show()
                     ' Setting TopMost and clearing it again brings the form to the front without
                     ' keeping it above other windows.
@@ -45,10 +45,10 @@ Module DuplicateScanner
                         End If
                     Next
 
-                    ' This loop only ends once gInSplash is set back to False elsewhere.
+                    ' This loop only ends once gIsSettingsPage is set back to False elsewhere.
                     Do
                         Windows.Forms.Application.DoEvents()
-                    Loop Until gInSplash = False
+                    Loop Until gIsSettingsPage = False
                 End If
 
                 _AlreadyRunning = False

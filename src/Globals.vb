@@ -12,7 +12,7 @@ Module Globals
     ''' True while the settings dialog (or the first-run settings) is open; frmSettings_Closing
     ''' clears it.
     ''' </summary>
-    Public gInSplash As Boolean
+    Public gIsSettingsPage As Boolean
     Public gPauseSunday As Boolean
     Public gUpdatingOffers As Boolean
     ''' <summary>

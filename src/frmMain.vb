@@ -123,10 +123,10 @@ Public Class frmMain
             ofPreferences.TopMost = True
             ofPreferences.TopMost = False
 
-            gInSplash = True '### Global flag to indicate we are in splash mode for updating DB so code doesn't run
+            gIsSettingsPage = True '### Global flag to indicate we are in splash mode for updating DB so code doesn't run
             Do
                 System.Windows.Forms.Application.DoEvents()
-            Loop Until gInSplash = False
+            Loop Until gIsSettingsPage = False
         End If
 
         '### Wait for either splash to finish or update to finish (if bInitWithUpdate true)
@@ -250,13 +250,13 @@ Public Class frmMain
     End Sub
     Private Sub mnuOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsToolStripButton.Click
         Dim ofrmSettings As New frmSettings
-        If gInSplash = False Then
-            gInSplash = True
+        If gIsSettingsPage = False Then
+            gIsSettingsPage = True
             ofrmSettings.ShowDialog()
 
             Do
                 System.Windows.Forms.Application.DoEvents()
-            Loop Until gInSplash = False
+            Loop Until gIsSettingsPage = False
         End If
     End Sub
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
@@ -322,7 +322,7 @@ Public Class frmMain
             System.IO.File.Delete(System.AppDomain.CurrentDomain.BaseDirectory & gAppLockFile)
         End If
         CloseDB()
-        gInSplash = False
+        gIsSettingsPage = False
         Application.ExitThread()
 
     End Sub

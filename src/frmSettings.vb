@@ -611,7 +611,7 @@ Public Class frmSettings
     Private Sub frmSettings_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' This runs on every close, including the title-bar close, which neither saves nor
         ' restores ldOldData.
-        gInSplash = False
+        gIsSettingsPage = False
     End Sub
 
 #Region "Proxy Tab"
