@@ -70,7 +70,7 @@ Module DuplicateScanner
                 ReportMsg = String.Empty
 
                 clsIEDocument.Flush()
-                LogIndex = clsIEDocument.SetTextEx(_Keywords_Needed_For_The_Task & " " & URL & " ...", 1, -1)
+                LogIndex = clsIEDocument.SetTextEx(_Checking_Titles_Of & " " & URL & " ...", 1, -1)
                 AccountValidator.BuildDuplicatedTitleList(URL, False)
 
                 _PageTitle = PageFetcher.RequestPage("Home Page Title", URL)
@@ -107,14 +107,14 @@ Module DuplicateScanner
                                 clsIEDocument.SetTextEx(_Empty_String, 3, -1)
                                 clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
                                 clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                                gPopup.ShowPopup(_Duplicate_Title_in & wsID & _End_Brace_Sign & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                                gPopup.ShowPopup(_Results_Not_Read & wsID & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
                                 _AlreadyRunning = False
                                 Exit Sub
                             Else
                                 Len(Tmp)
                                 ' Parsing starts only from a response that has both "<title>" and the
-                                ' _No_More_Results marker.
-                                If InStr(1, Tmp, _No_More_Results, CompareMethod.Binary) <> 0 Then
+                                ' _Result_Entry_Start marker.
+                                If InStr(1, Tmp, _Result_Entry_Start, CompareMethod.Binary) <> 0 Then
                                     GoTo parseSnippet
                                 End If
                             End If
@@ -128,16 +128,16 @@ Module DuplicateScanner
                         clsIEDocument.SetTextEx(_Empty_String, 3, -1)
                         clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
                         clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                        gPopup.ShowPopup(_Duplicate_Title_in & wsID & _End_Brace_Sign & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                        gPopup.ShowPopup(_Results_Not_Read & wsID & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
                         _AlreadyRunning = False
 
                         Exit Sub
 
 parseSnippet:
                         Do
-                            ' Each _No_More_Results occurrence starts one entry. The search begins
+                            ' Each _Result_Entry_Start occurrence starts one entry. The search begins
                             ' after the previous hit, and the loop ends when InStr returns 0.
-                            foundCnt = InStr(foundCnt + 1, Tmp, _No_More_Results, CompareMethod.Binary)
+                            foundCnt = InStr(foundCnt + 1, Tmp, _Result_Entry_Start, CompareMethod.Binary)
                             Dim aTxt As String = String.Empty
                             Dim tTitle As String = String.Empty
 
@@ -174,7 +174,7 @@ parseSnippet:
                                     clsIEDocument.SetTextEx(_Empty_String, 3, -1)
                                     clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
                                     clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                                    gPopup.ShowPopup(_Duplicate_Title_in & wsID & _End_Brace_Sign & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                                    gPopup.ShowPopup(_Results_Not_Read & wsID & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
                                     _AlreadyRunning = False
                                     Exit Sub
                                 Else
@@ -200,12 +200,12 @@ parseSnippet:
                                                 gMainForm.lstAuctions.Items.Add(aTxt).SubItems.Add(tTitle)
                                                 gMainForm.lstAuctions.Items.Add(Item.Title).SubItems.Add(Item.Link)
 
-                                                clsIEDocument.SetTextEx(_Site_URL & aTxt & _CSV_Separator & tTitle, 3, -1)
-                                                clsIEDocument.SetTextEx(_Site_URL & Item.Title & _CSV_Separator & Item.Link, 3, -1)
+                                                clsIEDocument.SetTextEx(_Quote & aTxt & _CSV_Separator & tTitle, 3, -1)
+                                                clsIEDocument.SetTextEx(_Quote & Item.Title & _CSV_Separator & Item.Link, 3, -1)
                                                 clsIEDocument.Flush()
 
-                                                ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & aTxt & Comma & tTitle & vbNewLine
-                                                ReportMsg = ReportMsg & _Site_URL & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & Item.Title & Comma & Item.Link & vbNewLine
+                                                ReportMsg = ReportMsg & _Quote & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & aTxt & Comma & tTitle & vbNewLine
+                                                ReportMsg = ReportMsg & _Quote & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & Item.Title & Comma & Item.Link & vbNewLine
                                             End If
                                         Next
                                     End If
@@ -226,9 +226,9 @@ parseSnippet:
                         Loop Until foundCnt = 0
                         clsIEDocument.SetTextEx(_Empty_String, 1, RowIndex)
 
-                        ' Paging continues while the response contains _Only_Home_Page. Otherwise Page
+                        ' Paging continues while the response contains _Next_Page_Link. Otherwise Page
                         ' becomes 0 and ends the loop.
-                        If InStr(1, Tmp, _Only_Home_Page, CompareMethod.Binary) > 0 Then
+                        If InStr(1, Tmp, _Next_Page_Link, CompareMethod.Binary) > 0 Then
                             Page = Page + 1
                         Else
                             Page = 0

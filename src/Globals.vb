@@ -45,23 +45,23 @@ Module Globals
     Public Const _Websites_Table As String = "Websites"
     Public Const _Settings_Table As String = "Options"
     Public ReadOnly _Report_Email_Column As String = StringTable.GetString(-1273516162)
-    Public Const _Keywords_Needed_For_The_Task As String = "Checking the page titles of"
+    Public Const _Checking_Titles_Of As String = "Checking the page titles of"
     Public Const _Home_Page_Title_NotFound As String = "The page title could not be read."
     Public Const _Home_Page_Title_Hint As String = "Check the website address and the connection (Options, Internet and Proxy)."
     Public Const _Page_Log_File As String = "PageSource"
     Public Const _Empty_String As String = ""
     Public Const _Page_Source_Saved_In As String = "The page source was saved in "
-    Public Const _Duplicate_Title_in As String = "The results could not be read; the page is saved in """
-    Public Const _End_Brace_Sign As String = """."
+    Public Const _Results_Not_Read As String = "The results could not be read; the page is saved in """
+    Public Const _End_Quote As String = """."
     ''' <summary>
     ''' Starts each result entry of the search engine's page; the entry's link and title follow it.
     ''' </summary>
-    Public Const _No_More_Results As String = "<li class=""g"">"
+    Public Const _Result_Entry_Start As String = "<li class=""g"">"
     ''' <summary>
     ''' Stands on a results page while more pages follow.
     ''' </summary>
-    Public Const _Only_Home_Page As String = ">Next</a>"
-    Public Const _Site_URL As String = """"
+    Public Const _Next_Page_Link As String = ">Next</a>"
+    Public Const _Quote As String = """"
     Public Const _CSV_Separator As String = """, "
     Public Const Comma As String = ","
     Public Const _Terminate_String As String = " "

@@ -67,7 +67,7 @@ Public Class ScanTests
         Assert.Contains("site:http://new.sample.test/", File.ReadAllText(saved))
         Dim line As String = LogLines().Split(vbLf).Single(Function(l) l.StartsWith(_Page_Source_Saved_In)).Trim
         Assert.EndsWith(line.Substring(_Page_Source_Saved_In.Length), saved)
-        Assert.Contains(_Duplicate_Title_in, gPopup.Text)
+        Assert.Contains(_Results_Not_Read, gPopup.Text)
     End Sub
 
     <Fact>
