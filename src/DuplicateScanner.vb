@@ -20,9 +20,9 @@ Module DuplicateScanner
         _AlreadyRunning = True
         Try
 
-            Dim foundCnt, RowIndex, LogIndex, i, Page As Integer
+            Dim foundAt, RowIndex, LogIndex, i, Page As Integer
             Dim StopScan, Duplicated As Boolean
-            Dim wsID, _PageTitle, Tmp, URL As String
+            Dim savedFile, _PageTitle, Tmp, URL As String
             Dim Items As New List(Of DuplicateEntry)
             Dim ReportMsg As String = String.Empty
 
@@ -95,23 +95,22 @@ Module DuplicateScanner
                             End If
 
                             Tmp = PageFetcher.RequestPage("Page Content " & Page.ToString(), URL)
-                            foundCnt = InStr(1, Tmp, "<title>", CompareMethod.Binary)
+                            foundAt = InStr(1, Tmp, "<title>", CompareMethod.Binary)
 
-                            If foundCnt = 0 Then
+                            If foundAt = 0 Then
                                 If i < 3 Then Continue For
 
-                                wsID = WriteLogFile(_Page_Log_File, Tmp, True)
+                                savedFile = WriteLogFile(_Page_Log_File, Tmp, True)
                                 clsIEDocument.Flush()
                                 clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
                                 clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
                                 clsIEDocument.SetTextEx(_Empty_String, 3, -1)
-                                clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
+                                clsIEDocument.SetTextEx(_Page_Source_Saved_In & savedFile, 3, -1)
                                 clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                                gPopup.ShowPopup(_Results_Not_Read & wsID & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                                gPopup.ShowPopup(_Results_Not_Read & savedFile & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
                                 _AlreadyRunning = False
                                 Exit Sub
                             Else
-                                Len(Tmp)
                                 ' Parsing starts only from a response that has both "<title>" and the
                                 ' _Result_Entry_Start marker.
                                 If InStr(1, Tmp, _Result_Entry_Start, CompareMethod.Binary) <> 0 Then
@@ -121,14 +120,14 @@ Module DuplicateScanner
                         Next
 
                         ' Reached only when all four fetches had "<title>" but none had the marker.
-                        wsID = WriteLogFile(_Page_Log_File, Tmp, True)
+                        savedFile = WriteLogFile(_Page_Log_File, Tmp, True)
                         clsIEDocument.Flush()
                         clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
                         clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
                         clsIEDocument.SetTextEx(_Empty_String, 3, -1)
-                        clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
+                        clsIEDocument.SetTextEx(_Page_Source_Saved_In & savedFile, 3, -1)
                         clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                        gPopup.ShowPopup(_Results_Not_Read & wsID & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                        gPopup.ShowPopup(_Results_Not_Read & savedFile & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
                         _AlreadyRunning = False
 
                         Exit Sub
@@ -137,12 +136,12 @@ parseSnippet:
                         Do
                             ' Each _Result_Entry_Start occurrence starts one entry. The search begins
                             ' after the previous hit, and the loop ends when InStr returns 0.
-                            foundCnt = InStr(foundCnt + 1, Tmp, _Result_Entry_Start, CompareMethod.Binary)
+                            foundAt = InStr(foundAt + 1, Tmp, _Result_Entry_Start, CompareMethod.Binary)
                             Dim aTxt As String = String.Empty
                             Dim tTitle As String = String.Empty
 
-                            If foundCnt > 0 Then
-                                Dim found2nd As Integer = InStr(foundCnt, Tmp, "<a", CompareMethod.Binary)
+                            If foundAt > 0 Then
+                                Dim found2nd As Integer = InStr(foundAt, Tmp, "<a", CompareMethod.Binary)
                                 Dim foundEnd As Integer
 
                                 If found2nd > 0 Then
@@ -150,7 +149,7 @@ parseSnippet:
                                     If foundEnd > 0 Then aTxt = Mid(Tmp, found2nd + 7, foundEnd - found2nd - 7)
                                 End If
 
-                                found2nd = InStr(foundCnt + 1, Tmp, "<b>", CompareMethod.Binary)
+                                found2nd = InStr(foundAt + 1, Tmp, "<b>", CompareMethod.Binary)
                                 If found2nd > 0 Then
                                     foundEnd = InStr(found2nd, Tmp, "</b>", CompareMethod.Binary)
                                     If foundEnd > 0 Then
@@ -167,14 +166,14 @@ parseSnippet:
                                 ' An entry missing its link or title stops the whole scan and saves
                                 ' the page source.
                                 If tTitle = String.Empty Or aTxt = String.Empty Then
-                                    wsID = WriteLogFile(_Page_Log_File, Tmp, True)
+                                    savedFile = WriteLogFile(_Page_Log_File, Tmp, True)
                                     clsIEDocument.Flush()
                                     clsIEDocument.SetTextEx(_Empty_String, 1, LogIndex)
                                     clsIEDocument.SetTextEx(_Home_Page_Title_NotFound, 3, RowIndex)
                                     clsIEDocument.SetTextEx(_Empty_String, 3, -1)
-                                    clsIEDocument.SetTextEx(_Page_Source_Saved_In & wsID, 3, -1)
+                                    clsIEDocument.SetTextEx(_Page_Source_Saved_In & savedFile, 3, -1)
                                     clsIEDocument.SetTextEx(vbNewLine & vbNewLine, 3, -1)
-                                    gPopup.ShowPopup(_Results_Not_Read & wsID & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
+                                    gPopup.ShowPopup(_Results_Not_Read & savedFile & _End_Quote & vbNewLine & vbNewLine, gPopup.infoForeColor, 3000)
                                     _AlreadyRunning = False
                                     Exit Sub
                                 Else
@@ -184,10 +183,9 @@ parseSnippet:
 
                                     If Items.Count > 0 Then
                                         For Each Item As DuplicateEntry In Items
-                                            ' Entries store the link in Title and the title in Link.
                                             ' Titles match case-insensitively, and the same link
                                             ' repeated is not a duplicate.
-                                            If Item.Link.ToLower = tTitle.ToLower And aTxt <> Item.Title Then
+                                            If Item.Title.ToLower = tTitle.ToLower And aTxt <> Item.Link Then
                                                 ' A blank row separates pairs in the list view, but
                                                 ' none is added before the first pair.
                                                 If TotalFound > 0 Then
@@ -198,14 +196,14 @@ parseSnippet:
                                                 Duplicated = True
                                                 gGlobalFoundDuplicated = True
                                                 gMainForm.lstAuctions.Items.Add(aTxt).SubItems.Add(tTitle)
-                                                gMainForm.lstAuctions.Items.Add(Item.Title).SubItems.Add(Item.Link)
+                                                gMainForm.lstAuctions.Items.Add(Item.Link).SubItems.Add(Item.Title)
 
                                                 clsIEDocument.SetTextEx(_Quote & aTxt & _CSV_Separator & tTitle, 3, -1)
-                                                clsIEDocument.SetTextEx(_Quote & Item.Title & _CSV_Separator & Item.Link, 3, -1)
+                                                clsIEDocument.SetTextEx(_Quote & Item.Link & _CSV_Separator & Item.Title, 3, -1)
                                                 clsIEDocument.Flush()
 
                                                 ReportMsg = ReportMsg & _Quote & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & aTxt & Comma & tTitle & vbNewLine
-                                                ReportMsg = ReportMsg & _Quote & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & Item.Title & Comma & Item.Link & vbNewLine
+                                                ReportMsg = ReportMsg & _Quote & GetFixedText(String.Empty) & Comma & aTxt & _Terminate_String & Item.Link & Comma & Item.Title & vbNewLine
                                             End If
                                         Next
                                     End If
@@ -213,17 +211,17 @@ parseSnippet:
                                     ' Only entries not yet matched are stored. A title seen three
                                     ' times yields two pairs, each against its first occurrence.
                                     If Duplicated = False Then
-                                        Dim newItems As DuplicateEntry
-                                        newItems.Title = aTxt
-                                        newItems.Link = tTitle
-                                        Items.Add(newItems)
+                                        Dim newItem As DuplicateEntry
+                                        newItem.Title = tTitle
+                                        newItem.Link = aTxt
+                                        Items.Add(newItem)
                                     End If
                                 End If
                             End If
 
                             Windows.Forms.Application.DoEvents()
 
-                        Loop Until foundCnt = 0
+                        Loop Until foundAt = 0
                         clsIEDocument.SetTextEx(_Empty_String, 1, RowIndex)
 
                         ' Paging continues while the response contains _Next_Page_Link. Otherwise Page
@@ -252,8 +250,8 @@ parseSnippet:
                         ' both are enabled.
                         If gGlobalFoundDuplicated AndAlso AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Enable_Duplication_Email") = True Then
                             Dim Subject As String = _Result_Found_Duplications & TotalFound.ToString & _Duplicate_Title & GetPluralSuffix(TotalFound)
-                            Dim sss As New ActivityLogger
-                            sss.SendingHTMLMail(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailAddress")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailName")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
+                            Dim mailer As New ActivityLogger
+                            mailer.SendingHTMLMail(CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailAddress")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("MailName")), CStr(AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item(_Report_Email_Column)), Subject)
                         End If
 
                         If gGlobalFoundDuplicated AndAlso AppData.dsSettings.Tables(_Settings_Table).Rows(0).Item("Enable_Dup_Email") = True Then
