@@ -19,7 +19,7 @@ Public Class cMessageBox
         No = 7
     End Enum
 
-    Private myResults As String
+    Private myResults As Integer
     ''' <summary>
     ''' Codes: 1 OK, 6 Yes, 7 No, -1 yes/no timeout, 0 no answer yet.
     ''' </summary>
@@ -38,7 +38,7 @@ Public Class cMessageBox
     Public DefaultNo As Boolean
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
-        myResults = 1
+        myResults = enumResults.OK
         Me.Close()
     End Sub
 
@@ -84,12 +84,12 @@ Public Class cMessageBox
     End Sub
 
     Private Sub YesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YesButton.Click
-        myResults = 6
+        myResults = enumResults.Yes
         Me.Close()
     End Sub
 
     Private Sub NoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoButton.Click
-        myResults = 7
+        myResults = enumResults.No
         Me.Close()
     End Sub
 
@@ -102,7 +102,7 @@ Public Class cMessageBox
     End Sub
 
     Private Sub TimeoutTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeoutTimer.Tick
-        If OkButton.Visible Then myResults = 1
+        If OkButton.Visible Then myResults = enumResults.OK
         ' In yes/no mode a timeout gives -1, neither Yes nor No.
         If YesButton.Visible Then myResults = -1
         Me.Close()
