@@ -15,10 +15,10 @@ Partial Class frmMain
     Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
     Friend WithEvents CheckForUpdatesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents MyEBayToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents SearcgToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SearchToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents SystemAnnouncementsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents CurrentTimeToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents ShowInTToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ShowInNotepadToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents CopyToClipboardToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ClearLogToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
@@ -100,11 +100,11 @@ Partial Class frmMain
         Me.CheckTitlesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EBayToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MyEBayToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SearcgToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SearchToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SystemAnnouncementsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CurrentTimeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LogToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ShowInTToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ShowInNotepadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CopyToClipboardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ClearLogToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
@@ -380,7 +380,7 @@ Partial Class frmMain
         '
         'EBayToolStripMenuItem
         '
-        Me.EBayToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MyEBayToolStripMenuItem, Me.SearcgToolStripMenuItem, Me.SystemAnnouncementsToolStripMenuItem, Me.CurrentTimeToolStripMenuItem})
+        Me.EBayToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MyEBayToolStripMenuItem, Me.SearchToolStripMenuItem, Me.SystemAnnouncementsToolStripMenuItem, Me.CurrentTimeToolStripMenuItem})
         Me.EBayToolStripMenuItem.Name = "EBayToolStripMenuItem"
         Me.EBayToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.EBayToolStripMenuItem.Text = "eBay"
@@ -391,11 +391,11 @@ Partial Class frmMain
         Me.MyEBayToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
         Me.MyEBayToolStripMenuItem.Text = "My eBay"
         '
-        'SearcgToolStripMenuItem
+        'SearchToolStripMenuItem
         '
-        Me.SearcgToolStripMenuItem.Name = "SearcgToolStripMenuItem"
-        Me.SearcgToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
-        Me.SearcgToolStripMenuItem.Text = "Search"
+        Me.SearchToolStripMenuItem.Name = "SearchToolStripMenuItem"
+        Me.SearchToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
+        Me.SearchToolStripMenuItem.Text = "Search"
         '
         'SystemAnnouncementsToolStripMenuItem
         '
@@ -411,17 +411,17 @@ Partial Class frmMain
         '
         'LogToolStripMenuItem
         '
-        Me.LogToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowInTToolStripMenuItem, Me.CopyToClipboardToolStripMenuItem, Me.ClearLogToolStripMenuItem, Me.ToolStripSeparator3, Me.ShowEBayResponsesToolStripMenuItem})
+        Me.LogToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowInNotepadToolStripMenuItem, Me.CopyToClipboardToolStripMenuItem, Me.ClearLogToolStripMenuItem, Me.ToolStripSeparator3, Me.ShowEBayResponsesToolStripMenuItem})
         Me.LogToolStripMenuItem.Name = "LogToolStripMenuItem"
         Me.LogToolStripMenuItem.Size = New System.Drawing.Size(39, 20)
         Me.LogToolStripMenuItem.Text = "Check"
         '
-        'ShowInTToolStripMenuItem
+        'ShowInNotepadToolStripMenuItem
         '
-        Me.ShowInTToolStripMenuItem.Image = CType(resources.GetObject("ShowInTToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.ShowInTToolStripMenuItem.Name = "ShowInTToolStripMenuItem"
-        Me.ShowInTToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
-        Me.ShowInTToolStripMenuItem.Text = "&Show In Notepad"
+        Me.ShowInNotepadToolStripMenuItem.Image = CType(resources.GetObject("ShowInNotepadToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.ShowInNotepadToolStripMenuItem.Name = "ShowInNotepadToolStripMenuItem"
+        Me.ShowInNotepadToolStripMenuItem.Size = New System.Drawing.Size(189, 22)
+        Me.ShowInNotepadToolStripMenuItem.Text = "&Show In Notepad"
         '
         'CopyToClipboardToolStripMenuItem
         '

@@ -288,7 +288,7 @@ Public Class frmMain
 
         SystemHelper.OpenFileOrFolder(gMyEBayUrl & SystemHelper.GetFixedText(String.Empty) & gMyEBayUrlPath)
     End Sub
-    Private Sub mnuSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearcgToolStripMenuItem.Click
+    Private Sub mnuSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToolStripMenuItem.Click
         SystemHelper.OpenFileOrFolder(gSearchUrl & SystemHelper.GetFixedText(String.Empty))
     End Sub
     Private Sub mnuAnnounce_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SystemAnnouncementsToolStripMenuItem.Click
@@ -297,7 +297,7 @@ Public Class frmMain
     Private Sub mnuCurrentTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrentTimeToolStripMenuItem.Click
         SystemHelper.OpenFileOrFolder(gUrlCurrentTime & SystemHelper.GetFixedText(String.Empty) & gUrlCurrentTimePath)
     End Sub
-    Private Sub ShowInTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowInTToolStripMenuItem.Click
+    Private Sub ShowInNotepadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowInNotepadToolStripMenuItem.Click
         Globals.NotePadEBayLog()
     End Sub
     Private Sub CopyToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToClipboardToolStripMenuItem.Click
