@@ -150,7 +150,7 @@ Public Class frmMain
         End If
     End Sub
     ' ### events ###
-    Private Sub Tabs_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Me.lstLog.Columns.Item(1).Width = Me.lstLog.Size.Width - Me.lstLog.Columns.Item(0).Width - 22
         If WindowState <> FormWindowState.Minimized Then
             If lstLog.Items.Count > 0 Then lstLog.EnsureVisible(lstLog.Items.Count - 1)
@@ -237,7 +237,7 @@ Public Class frmMain
     End Sub
 
     ' ### menu selections ###
-    Private Sub lstTrayAuctions_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DesktopPopup.Click
+    Private Sub DesktopPopup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DesktopPopup.Click
         Dim auction As String = gMainForm.DesktopPopup.Text
         Dim loc As Integer = InStr(1, auction, """", CompareMethod.Binary)
         If loc > 0 Then
