@@ -379,42 +379,42 @@ Public Class frmMain
     End Sub
 
     Private Sub tmrCheckForNewOffers_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCheckForNewOffers.Tick
-        Dim iHours As Integer
+        Dim iMinutes As Integer
         If bUpdateOnLoad = True Then
             iStartupDelay = iStartupDelay + 1
             Dim sFreq As String = AppData.dsSettings.Tables(DB.tFormInfo).Rows(0)(DB.cAutoCheckFrequency).ToString
             Select Case sFreq
                 Case TCF.OneM
-                    iHours = 1
+                    iMinutes = 1
                 Case TCF.TwoM
-                    iHours = 2
+                    iMinutes = 2
                 Case TCF.FiveM
-                    iHours = 3
+                    iMinutes = 3
                 Case TCF.TwentyFiveM
-                    iHours = 5
+                    iMinutes = 5
                 Case TCF.FiftyM
-                    iHours = 10
+                    iMinutes = 10
                 Case TCF.OneHundredM
-                    iHours = 15
+                    iMinutes = 15
                 Case TCF.TwoHundredM
-                    iHours = 30
+                    iMinutes = 30
                 Case TCF.TicketsFrom15Mto60M
-                    iHours = 60
+                    iMinutes = 60
                 Case TCF.TicketsFrom62Mto360M
-                    iHours = 120
+                    iMinutes = 120
                 Case TCF.EighteenM
-                    iHours = 360
+                    iMinutes = 360
                 Case TCF.NineteenM
-                    iHours = 720
+                    iMinutes = 720
                 Case TCF.TwentyM
-                    iHours = 720
+                    iMinutes = 720
                 Case TCF.TwentyOneM
-                    iHours = 5040
+                    iMinutes = 5040
                 Case TCF.TwentySevenAndTwentyEightM
                     iStartupDelay = 1
-                    iHours = 5040
+                    iMinutes = 5040
             End Select
-            If iStartupDelay >= iHours Then
+            If iStartupDelay >= iMinutes Then
                 iStartupDelay = 0
                 If mnuCheckBestOffers.Enabled = True Then
                     If gUpdatingOffers = False Then
