@@ -145,7 +145,7 @@ Module Globals
     ''' <summary>
     ''' Keeps a copy of the data file as loaded at the start in the Backups folder, one a day.
     ''' </summary>
-    Public Sub SaveActivePrices()
+    Public Sub BackupDataFile()
         File.Copy(AppDomain.CurrentDomain.BaseDirectory & pDBFileName, AppDomain.CurrentDomain.BaseDirectory & "Backups\DBBackup" & Format(Now, "yyyyMMdd") & ".xml", True)
     End Sub
 #End Region
@@ -200,7 +200,7 @@ Module Globals
     ''' <summary>
     ''' Hands the tray menu to a tray icon; double-clicking the icon brings the window back.
     ''' </summary>
-    Public Sub CreateEBayGroup()
+    Public Sub CreateTrayIcon()
         tray = New NotifyIcon
         tray.Icon = gMainForm.Icon
         tray.Text = gMainForm.Text

@@ -94,7 +94,7 @@ Public Class frmMain
         If New DirectoryInfo(System.AppDomain.CurrentDomain.BaseDirectory & "Backups").Exists = False Then
             System.IO.Directory.CreateDirectory(System.AppDomain.CurrentDomain.BaseDirectory & "Backups")
         End If
-        Globals.SaveActivePrices()
+        Globals.BackupDataFile()
         If AppData.dsSettings.Tables(DB.tFormInfo).Rows(0)(DB.cShowSplash) = True Then ofrmSplash.Show()
         If AppData.dsSettings.Tables(DB.tLog).Rows.Count > 0 Then
             Dim i As Integer
@@ -137,8 +137,8 @@ Public Class frmMain
 
         tmrCheckForNewOffers.Enabled = True
 
-        ' ### Create Group items here (includes all settings)
-        CreateEBayGroup()
+        ' ### Create the tray icon here (with the tray menu)
+        CreateTrayIcon()
         bGUIBusy = False
 
     End Sub
